@@ -8,7 +8,7 @@ Public Class ConnectToPSE
 
         'Try block to avoid issues with VS execution
         Try
-            lVersion.Text = "Version " + My.Application.Deployment.CurrentVersion.ToString.Remove(5)
+            lVersion.Text = "Version " + deploymentVersion().Remove(5)
         Catch ex As Exception
             lVersion.Text = "N/A"
         End Try

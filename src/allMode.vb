@@ -56,7 +56,7 @@ Public Class allMode
 
         'Set the Welcome Label
         Try
-            lVersion.Text = "Version " + My.Application.Deployment.CurrentVersion.ToString.Remove(5)
+            lVersion.Text = "Version " + deploymentVersion().Remove(5)
         Catch ex As Exception
             lVersion.Text = "N/A"
         End Try

@@ -241,6 +241,13 @@ Module utilities
         ' is unchanged.
         dgv.Rows(row).Cells(col).Value = textValue
     End Sub
+    ' The deployment version, read apart from the forms' Load so that a missing deployment
+    ' library fails inside their Try.
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)>
+    Public Function deploymentVersion() As String
+        Return My.Application.Deployment.CurrentVersion.ToString
+    End Function
+
     'Wait X seconds using sub, but refresh CPU periodically to avoid locking up.
     ' this appears to work a little better than the app.DoEvents
     Public Sub fancyWait(ByVal waitMs As Integer)

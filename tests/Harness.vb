@@ -1,0 +1,75 @@
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+' Test harness: each test runs on a UI thread of its own, so the program's default form instances
+' start fresh; it brings its own board file for the device stand-in, pumps window events, and
+' answers the program's modal windows from a timer.
+Module Harness
+
+    Public Sub RunUi(ByVal body As Action)
+        Dim failure As Exception = Nothing
+        Dim thread As New Threading.Thread(
+            Sub()
+                Try
+                    body()
+                Catch ex As Exception
+                    failure = ex
+                Finally
+                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                        f.Dispose()
+                    Next
+                End Try
+            End Sub)
+        thread.SetApartmentState(Threading.ApartmentState.STA)
+        thread.Start()
+        thread.Join()
+        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
+    End Sub
+
+    ' Writes a board file of the test's own and points the stand-in at it.
+    Public Function UseBoard(ByVal text As String) As String
+        Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), "valroro-board-" & Guid.NewGuid().ToString("N") & ".txt")
+        File.WriteAllText(path, text)
+        Environment.SetEnvironmentVariable("VALRORO_BOARD", path)
+        Return path
+    End Function
+
+    Public Sub Pump(ByVal ms As Integer)
+        Dim until As Date = Date.Now.AddMilliseconds(ms)
+        Do
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop While Date.Now < until
+    End Sub
+
+    ' Calls answer for each modal window that opens from now on, until it returns True.
+    Public Sub OnModal(ByVal answer As Func(Of Form, Boolean))
+        Dim seen As New HashSet(Of Form)
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick,
+            Sub()
+                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                    If f.Modal AndAlso f.Visible AndAlso seen.Add(f) AndAlso answer(f) Then
+                        timer.Stop()
+                        Exit For
+                    End If
+                Next
+            End Sub
+        timer.Start()
+    End Sub
+
+    ' The text of a message box window.
+    Public Function MessageText(ByVal box As Form) As String
+        Dim field = box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Return If(field Is Nothing, box.Text, CStr(field.GetValue(box)))
+    End Function
+
+    ' Shows the connection wizard as the program starts it and scans the bus.
+    Public Function ScannedWizard(ByVal board As String) As ConnectToPSE
+        UseBoard(board)
+        Dim wizard As ConnectToPSE = Global.valroro.My.MyProject.Forms.ConnectToPSE
+        wizard.Show()
+        wizard.bScanDevices.PerformClick()
+        Return wizard
+    End Function
+
+End Module
