@@ -89,6 +89,9 @@ Public Class allMode
                 .lPseAllocPwr1B.Enabled = is4pMode
 
                 .lMaxPowerDS1.Enabled = is4pMode
+
+                AddHandler .lCurrent1.Click, AddressOf iLabels_Click
+                AddHandler .lPower1.Click, AddressOf pLabels_Click
             End With
             k = k + 1
         Loop While k <= 3

@@ -22,7 +22,7 @@ Module Harness
         thread.SetApartmentState(Threading.ApartmentState.STA)
         thread.Start()
         thread.Join()
-        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
+        If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
     End Sub
 
     ' Writes a board file of the test's own and points the stand-in at it.
@@ -61,6 +61,20 @@ Module Harness
     Public Function MessageText(ByVal box As Form) As String
         Dim field = box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         Return If(field Is Nothing, box.Text, CStr(field.GetValue(box)))
+    End Function
+
+    ' Clicks a control that has no PerformClick, such as a label or a picture.
+    Public Sub ClickOn(ByVal target As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, New Object() {EventArgs.Empty})
+    End Sub
+
+    ' Fills a file dialog window with a path and confirms it.
+    Public Function FillFileDialog(ByVal dialog As Form, ByVal path As String) As Boolean
+        Dim nameBox = dialog.Controls.OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+        If nameBox Is Nothing Then Return False
+        nameBox.Text = path
+        dialog.Controls.OfType(Of Button).First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
+        Return True
     End Function
 
     ' Shows the connection wizard as the program starts it and scans the bus.

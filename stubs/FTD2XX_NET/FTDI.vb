@@ -144,13 +144,15 @@ Namespace FTD2XX_NET
             Return value.ToString("X2")
         End Function
 
-        ' The chips a write reaches: one chip, or all of a group through a broadcast or pair address.
+        ' The chips a write reaches: one chip, all PSEs (0x30), all super PDs (0x3F), or both halves
+        ' of a super PD port through its pair address (0x50 + 2k).
         Private Shared Function Targets(ByVal address As Integer) As List(Of Integer)
             Dim list As New List(Of Integer)
             For Each chip As Integer In chips.Keys
                 If chip = address _
                     OrElse (address = &H30 AndAlso IsPse(chip)) _
-                    OrElse (address = &H3F AndAlso chip >= &H40 AndAlso chip <= &H4F) Then
+                    OrElse (address = &H3F AndAlso chip >= &H40 AndAlso chip <= &H4F) _
+                    OrElse (address >= &H50 AndAlso address <= &H57 AndAlso (address And 1) = 0 AndAlso (chip And &HFE) = address - &H10) Then
                     list.Add(chip)
                 End If
             Next
@@ -172,8 +174,26 @@ Namespace FTD2XX_NET
         End Function
 
         Private Shared Function GetRegister(ByVal chip As Integer, ByVal reg As Integer) As Byte
-            Return chips(chip)(reg)
+            Dim regs() As Byte = chips(chip)
+            If IsPse(chip) AndAlso reg >= &H3 AndAlso reg <= &HB AndAlso (reg And 1) = 1 Then
+                ' Clear-on-read copy of the event register just below it.
+                Dim events As Byte = regs(reg - 1)
+                regs(reg - 1) = 0
+                Return events
+            End If
+            Return regs(reg)
         End Function
+
+        ' Turns one channel (0 = A, 1 = B) of a PSE port on or off; the port's status and events follow.
+        Private Shared Sub SetChannel(ByVal regs() As Byte, ByVal port As Integer, ByVal channel As Integer, ByVal isOn As Boolean)
+            Dim statusReg As Integer = &H6C + (port >> 1)
+            Dim bits As Integer = &H11 << (2 * (port And 1) + channel)     ' pe and pg
+            regs(statusReg) = CByte(If(isOn, regs(statusReg) Or bits, regs(statusReg) And Not bits))
+            Dim portOn As Boolean = (regs(statusReg) And (&H3 << (2 * (port And 1)))) <> 0
+            Dim portBits As Integer = &H11 << port
+            regs(&H10) = CByte(If(portOn, regs(&H10) Or portBits, regs(&H10) And Not portBits))
+            regs(&H2) = CByte(regs(&H2) Or portBits)
+        End Sub
 
         Private Shared Sub SetRegister(ByVal chip As Integer, ByVal reg As Integer, ByVal value As Byte)
             Dim regs() As Byte = chips(chip)
@@ -187,6 +207,25 @@ Namespace FTD2XX_NET
                 End If
             ElseIf IsPse(chip) AndAlso reg = &HED Then
                 downloadCount += 1
+            ElseIf IsPse(chip) AndAlso (reg = &H19 OrElse reg = &H6E) Then
+                ' pwrpb: bit N powers port N on, bit N+4 off; lpwrpb: bit N channel A on, bit N+4 B on.
+                For port As Integer = 0 To 3
+                    Dim onBit As Boolean = (value And (1 << port)) <> 0
+                    Dim highBit As Boolean = (value And (16 << port)) <> 0
+                    If reg = &H19 Then
+                        If onBit OrElse highBit Then
+                            SetChannel(regs, port, 0, onBit)
+                            SetChannel(regs, port, 1, onBit)
+                        End If
+                    Else
+                        If onBit Then SetChannel(regs, port, 0, True)
+                        If highBit Then SetChannel(regs, port, 1, True)
+                    End If
+                Next
+            ElseIf IsPse(chip) AndAlso reg >= &H45 AndAlso reg <= &H54 AndAlso (reg - &H45) Mod 5 = 0 AndAlso (value And 4) <> 0 Then
+                ' hpfeatN acs_req_l: the port's autoclass measurement (xpNmsb bit 6) reads as done.
+                Dim xpMsb As Integer = &H33 + 4 * ((reg - &H45) \ 5)
+                regs(xpMsb) = CByte(regs(xpMsb) Or &H40)
             End If
             regs(reg) = value
         End Sub
