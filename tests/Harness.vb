@@ -41,6 +41,17 @@ Module Harness
         Loop While Date.Now < until
     End Sub
 
+    ' Pumps events until the condition holds or the time is up.
+    Public Function WaitFor(ByVal condition As Func(Of Boolean), Optional ByVal ms As Integer = 5000) As Boolean
+        Dim until As Date = Date.Now.AddMilliseconds(ms)
+        Do
+            If condition() Then Return True
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop While Date.Now < until
+        Return condition()
+    End Function
+
     ' Calls answer for each modal window that opens from now on, until it returns True.
     Public Sub OnModal(ByVal answer As Func(Of Form, Boolean))
         Dim seen As New HashSet(Of Form)
@@ -84,6 +95,14 @@ Module Harness
         wizard.Show()
         wizard.bScanDevices.PerformClick()
         Return wizard
+    End Function
+
+    ' The dashboard as Quick Launch opens it for the first chip of the board, after its first poll.
+    Public Function LaunchedDashboard(ByVal board As String) As allMode
+        ScannedWizard(board).bQuickLaunch.PerformClick()
+        Dim dashboard As allMode = Global.valroro.My.MyProject.Forms.allMode
+        WaitFor(Function() dashboard.lSystemVoltage.Text.EndsWith("V"))
+        Return dashboard
     End Function
 
 End Module
