@@ -280,7 +280,7 @@ Public Class PortControls
                     PwrBit = CByte(17 << s_portNo)
                     rtbAppendLine(rtbCmdLog, Environment.NewLine & "lpwrpb: Powering on Channels A and  B" & Environment.NewLine)
             End Select
-            LogWrite(rtbCmdLog, 2, "Wrote Chip 0x" & twoNibbleHex(s_chipNo) & " RegAddr: lpwrpb  Data: " & twoNibbleHex(&H12))
+            LogWrite(rtbCmdLog, 2, "Wrote Chip 0x" & twoNibbleHex(s_chipNo) & " RegAddr: lpwrpb  Data: " & twoNibbleHex(PwrBit))
             registerWrite(s_chipNo, &H6E, PwrBit)
             loopCount = 0
             ' This polls up to ten times at one-second intervals on the UI thread, so the window
@@ -709,7 +709,7 @@ Public Class PortControls
             ' Tag holds the numeric class that computeAssignedClass reads through Convert.ToByte.
             lClassResult.Text = statpClsTextMapper((detReg And CType(&HF, Byte)), (detReg And CType(&HF0, Byte)) >> 4, True)
             lClassResult.Tag = statpClsNumMapper((detReg And CType(&HF, Byte)), (detReg And CType(&HF0, Byte)) >> 4, True)
-            _setBackColorBasedOnDetectionStatus(lDetectResult, detReg)
+            _setBackColorBasedOnDetectionStatus(lDetectResult, detReg And CType(&HF, Byte))
 
             lDetectResultA.Text = statpDetTextMapper(detRegA And CType(&HF, Byte), False)
             lClassResultA.Text = statpClsTextMapper((detRegA And CType(&HF, Byte)), (detRegA And CType(&HF0, Byte)) >> 4, False)
@@ -906,7 +906,8 @@ Public Class PortControls
 
         'autoclass
         temp = pcta.PopByte()
-        chk_AcsReqP.Checked = CType(temp And CByte(&H2), Boolean)
+        ' hpfeatN bit 1 disables physical-layer autoclass, so the box is checked when it is clear.
+        chk_AcsReqP.Checked = ((temp And CByte(&H2)) = 0)
 
         'Read hpmdN as one byte
         temp = pcta.PopByte()
@@ -1309,8 +1310,8 @@ Public Class PortControls
                 'We must re-read from hw to find assigned class
                 assignedClassB = registerRead(s_chipNo, CByte(&H49 + (s_portNo * 5)))
                 ' Channel B's assigned class code is bits 7:5 of hpstatN; channel A's is bits 4:2,
-                ' as read further down.
-                assignedClassB = CByte((assignedClassB And &HE0) >> 5)
+                ' as read further down. Code 0 is class 1, as in processAutoclass.
+                assignedClassB = CByte(((assignedClassB And &HE0) >> 5) + 1)
 
                 'We must override the assigned class for the Channel B pin and
                 'shunt the open pin LED for thermal protection by avoiding
@@ -1361,7 +1362,7 @@ Public Class PortControls
 
                 'We must re-read from hw to find assigned class
                 assignedClassA = registerRead(s_chipNo, CByte(&H49 + (s_portNo * 5)))
-                assignedClassA = CByte((assignedClassA And CInt(28)) >> 2)
+                assignedClassA = CByte(((assignedClassA And CInt(28)) >> 2) + 1)
 
                 'We must override the assigned class for the Channel A pin and
                 'shunt the open pin LED for thermal protection by avoiding

@@ -68,6 +68,28 @@ Module Harness
         timer.Start()
     End Sub
 
+    ' Runs work on the next modal window of type T while it is open, then closes it; the returned
+    ' check, called after the window has gone, rethrows what work threw.
+    Public Function WhenModal(Of T As Form)(ByVal work As Action(Of T)) As Action
+        Dim shown As Boolean = False
+        Dim failure As Exception = Nothing
+        OnModal(Function(f)
+                    If Not TypeOf f Is T Then Return False
+                    shown = True
+                    Try
+                        work(DirectCast(f, T))
+                    Catch ex As Exception
+                        failure = ex
+                    End Try
+                    f.Close()
+                    Return True
+                End Function)
+        Return Sub()
+                   Assert.True(shown, GetType(T).Name & " was not shown")
+                   If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
+               End Sub
+    End Function
+
     ' The text of a message box window.
     Public Function MessageText(ByVal box As Form) As String
         Dim field = box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
