@@ -101,6 +101,11 @@ Module Harness
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, New Object() {EventArgs.Empty})
     End Sub
 
+    ' Clicks the content of a grid cell, as a click on a cell's button does.
+    Public Sub ClickCell(ByVal grid As DataGridView, ByVal column As Integer, ByVal row As Integer)
+        GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, New Object() {New DataGridViewCellEventArgs(column, row)})
+    End Sub
+
     ' Fills a file dialog window with a path and confirms it.
     Public Function FillFileDialog(ByVal dialog As Form, ByVal path As String) As Boolean
         Dim nameBox = dialog.Controls.OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
