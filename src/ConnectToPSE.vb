@@ -431,6 +431,17 @@ Public Class ConnectToPSE
         gbDownload.Enabled = True
     End Sub
 
+    Private Sub pbLinearLabel_Click(sender As Object, e As EventArgs) Handles pbLinearLabel.Click
+        If Not My.Application.IsNetworkDeployed Then
+            If OBDEREN9101p1.Visible Then
+                OBDEREN9101p1.BringToFront()
+            Else
+                'Pop up'
+                OBDEREN9101p1.Show()
+            End If
+        End If
+    End Sub
+
     Private Sub bQuickLaunch_Click_1(sender As Object, e As EventArgs) Handles bQuickLaunch.Click
         Dim fourPort As Boolean
         Me.Hide()
