@@ -73,7 +73,7 @@ Public Class DashboardTests
         RunUi(
             Sub()
                 Dim dashboard = LaunchedDashboard(Board)
-                Dim saved As String = Path.Combine(Path.GetTempPath(), "valroro-log-" & Guid.NewGuid().ToString("N") & ".txt")
+                Dim saved As String = TempPath("log.txt")
                 OnModal(Function(dialog) FillFileDialog(dialog, saved))
                 dashboard.bSaveLog.PerformClick()
                 Assert.Contains("Port 2 Power Enabled Event", File.ReadAllText(saved))

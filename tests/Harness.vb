@@ -17,6 +17,10 @@ Module Harness
                     For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
                         f.Dispose()
                     Next
+                    For Each path As String In tempFiles
+                        File.Delete(path)
+                    Next
+                    tempFiles.Clear()
                 End Try
             End Sub)
         thread.SetApartmentState(Threading.ApartmentState.STA)
@@ -25,9 +29,18 @@ Module Harness
         If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
     End Sub
 
+    Private ReadOnly tempFiles As New List(Of String)
+
+    ' A path for a file of the test's own, deleted when the test ends.
+    Public Function TempPath(ByVal kind As String) As String
+        Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), "valroro-" & Guid.NewGuid().ToString("N") & "-" & kind)
+        tempFiles.Add(path)
+        Return path
+    End Function
+
     ' Writes a board file of the test's own and points the stand-in at it.
     Public Function UseBoard(ByVal text As String) As String
-        Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), "valroro-board-" & Guid.NewGuid().ToString("N") & ".txt")
+        Dim path As String = TempPath("board")
         File.WriteAllText(path, text)
         Environment.SetEnvironmentVariable("VALRORO_BOARD", path)
         Return path

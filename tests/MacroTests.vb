@@ -41,7 +41,7 @@ Public Class MacroTests
                 macro.bRdI2C.PerformClick()
                 macro.bWait.PerformClick()
                 Dim text = macro.rtbMacro.Text
-                Dim file = Path.Combine(Path.GetTempPath(), "valroro-macro-" & Guid.NewGuid().ToString("N") & ".i2c")
+                Dim file = TempPath("macro.i2c")
                 OnModal(Function(dialog) FillFileDialog(dialog, file))
                 macro.bSaveMacro.PerformClick()
                 macro.bClearMacro.PerformClick()

@@ -25,6 +25,12 @@ Public Class RegisterWindowTests
         Return window.gbRegMap.Controls.OfType(Of T)().First(Function(c) FieldOf(c).isMatch(address, lsb))
     End Function
 
+    ' Moves a scroll bar as a user's drag does.
+    Private Shared Sub ScrollTo(ByVal bar As ScrollBar, ByVal value As Integer)
+        bar.Value = value
+        GetType(ScrollBar).GetMethod("OnScroll", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(bar, New Object() {New ScrollEventArgs(ScrollEventType.EndScroll, value)})
+    End Sub
+
     Private Shared Function FieldOf(ByVal c As Control) As regField
         If TypeOf c Is regFieldButton Then Return DirectCast(c, regFieldButton).f_regField
         If TypeOf c Is regFieldComboBox Then Return DirectCast(c, regFieldComboBox).f_regField
@@ -66,8 +72,7 @@ Public Class RegisterWindowTests
                 GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(opmd1, New Object() {EventArgs.Empty})
                 Assert.True(WaitFor(Function() m_address.registerRead(&H24, &H12) = &HAB))
                 Dim cut1 = Field(Of regFieldIcutScrollBar)(window, 71, 0)
-                cut1.Value = &H10
-                GetType(ScrollBar).GetMethod("OnScroll", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(cut1, New Object() {New ScrollEventArgs(ScrollEventType.EndScroll, &H10)})
+                ScrollTo(cut1, &H10)
                 Assert.Equal("iCUT = 300ma", cut1.f_FullLabel.Text)
                 Assert.True(WaitFor(Function() m_address.registerRead(&H24, &H47) = &H10))
                 m_address.registerWrite(&H24, &H12, &H55)
@@ -152,8 +157,7 @@ Public Class RegisterWindowTests
                 Assert.True(aux.Visible)
                 Dim police = aux.gbRegMap.Controls.OfType(Of regFieldPoliceScrollBar).First(Function(c) c.f_regField.f_Name = "p1_polcurravg")
                 Assert.True(WaitFor(Function() police.f_FullLabel.Text = "p1_polcurravg = 1000ma"), police.f_FullLabel.Text)
-                police.Value = &H20
-                GetType(ScrollBar).GetMethod("OnScroll", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(police, New Object() {New ScrollEventArgs(ScrollEventType.EndScroll, &H20)})
+                ScrollTo(police, &H20)
                 Assert.True(WaitFor(Function() m_address.registerRead(&H24, &H61) = &H20))
             End Sub)
     End Sub

@@ -92,7 +92,7 @@ Public Class WizardTests
         Dim log As String = Nothing
         RunUi(
             Sub()
-                Dim package As String = Path.GetTempFileName()
+                Dim package As String = TempPath("package")
                 File.WriteAllBytes(package, Enumerable.Repeat(CByte(&H5A), bytes).ToArray())
                 OnModal(Function(dialog) FillFileDialog(dialog, package))
                 Dim wizard = ScannedWizard(TwoChips)
