@@ -109,14 +109,19 @@ Module Harness
         Return If(field Is Nothing, box.Text, CStr(field.GetValue(box)))
     End Function
 
+    ' Raises a control's event through its protected On... method, as a user's action does.
+    Public Sub Raise(Of T As Control)(ByVal target As T, ByVal onMethod As String, ByVal args As EventArgs)
+        GetType(T).GetMethod(onMethod, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, New Object() {args})
+    End Sub
+
     ' Clicks a control that has no PerformClick, such as a label or a picture.
     Public Sub ClickOn(ByVal target As Control)
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, New Object() {EventArgs.Empty})
+        Raise(target, "OnClick", EventArgs.Empty)
     End Sub
 
     ' Clicks the content of a grid cell, as a click on a cell's button does.
     Public Sub ClickCell(ByVal grid As DataGridView, ByVal column As Integer, ByVal row As Integer)
-        GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, New Object() {New DataGridViewCellEventArgs(column, row)})
+        Raise(grid, "OnCellContentClick", New DataGridViewCellEventArgs(column, row))
     End Sub
 
     ' Fills a file dialog window with a path and confirms it.

@@ -28,7 +28,7 @@ Public Class RegisterWindowTests
     ' Moves a scroll bar as a user's drag does.
     Private Shared Sub ScrollTo(ByVal bar As ScrollBar, ByVal value As Integer)
         bar.Value = value
-        GetType(ScrollBar).GetMethod("OnScroll", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(bar, New Object() {New ScrollEventArgs(ScrollEventType.EndScroll, value)})
+        Raise(bar, "OnScroll", New ScrollEventArgs(ScrollEventType.EndScroll, value))
     End Sub
 
     Private Shared Function FieldOf(ByVal c As Control) As regField
@@ -69,7 +69,7 @@ Public Class RegisterWindowTests
                 Assert.True(WaitFor(Function() m_address.registerRead(&H24, 1) = &H6C))
                 ClickOn(opmd1.f_label)
                 opmd1.SelectedIndex = 3
-                GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(opmd1, New Object() {EventArgs.Empty})
+                Raise(Of ComboBox)(opmd1, "OnSelectionChangeCommitted", EventArgs.Empty)
                 Assert.True(WaitFor(Function() m_address.registerRead(&H24, &H12) = &HAB))
                 Dim cut1 = Field(Of regFieldIcutScrollBar)(window, 71, 0)
                 ScrollTo(cut1, &H10)
