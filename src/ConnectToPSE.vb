@@ -231,7 +231,7 @@ Public Class ConnectToPSE
         ' and skip buttons as they were.
         If currentFirmwareRev = gcPseLatestFirmware Then
             'currently loaded firmware is the present version so default to that selection
-            rbCurrentlyLoaded.Select()
+            rbCurrentlyLoaded.Checked = True
             bDownloadFirmware.Enabled = False
             bQuickLaunch.Enabled = True
             bAdvancedOptions.Enabled = True
@@ -239,7 +239,7 @@ Public Class ConnectToPSE
         ElseIf currentFirmwareRev < gcPseLatestFirmware Then
             LogEventBold(Environment.NewLine + "PSE is running out-of-date firmware code." + Environment.NewLine + _
             "Code Download is recommended." + Environment.NewLine)
-            rbFileDownload.Select()
+            rbFileDownload.Checked = True
             bQuickLaunch.Enabled = True
             bAdvancedOptions.Enabled = True
             bDownloadSkip.Enabled = True

@@ -1018,7 +1018,7 @@ Public Class allMode
     ''' Closing this form ends the application unless the connection form is on screen.
     ''' </summary>
     Private Sub allMode_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
-        If Not ConnectToPSE.Visible Then
+        If Not ConnectToPSE.Visible And e.CloseReason <> CloseReason.ApplicationExitCall Then
             Application.Exit()
         End If
 

@@ -104,6 +104,20 @@ Public Class DashboardTests
     End Sub
 
     <Fact>
+    Public Sub ClosingTheDashboardWithTheWizardHiddenClosesTheProgramOnce()
+        RunUi(
+            Sub()
+                Dim dashboard = LaunchedDashboard(Board)
+                Dim closings As New List(Of CloseReason)
+                AddHandler dashboard.FormClosing, Sub(sender, e) closings.Add(e.CloseReason)
+                dashboard.Close()
+                ' The user's close calls Application.Exit, which closes the form once more, inside it.
+                Assert.Equal("ApplicationExitCall UserClosing", String.Join(" ", closings))
+                Assert.Empty(Application.OpenForms)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub MacroButtonAndLogoOpenTheirTools()
         RunUi(
             Sub()

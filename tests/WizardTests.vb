@@ -61,6 +61,21 @@ Public Class WizardTests
     End Sub
 
     <Fact>
+    Public Sub DownloadChoiceFollowsTheSelectedChipsRevision()
+        RunUi(
+            Sub()
+                Dim wizard = ScannedWizard(TwoChips & vbLf & "23 1B=64 43=3A 41=07")
+                wizard.bAdvancedOptions.PerformClick()
+                Assert.True(wizard.rbCurrentlyLoaded.Checked)
+                Assert.False(wizard.bDownloadFirmware.Enabled)
+                wizard.cbI2CAddress.SelectedIndex = 3
+                Assert.Contains("Code Download is recommended", wizard.rtbLog.Text)
+                Assert.True(wizard.rbFileDownload.Checked)
+                Assert.True(wizard.bDownloadFirmware.Enabled)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub AdvancedOptionsOpensStepTwoAndTheRevisionLabelRereadsIt()
         RunUi(
             Sub()
