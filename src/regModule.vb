@@ -1221,8 +1221,11 @@ Module regModule
             Dim aComboBox As regFieldComboBox = CType(.f_regField.f_Control, regFieldComboBox)
 
             ' For limit fields the main form refreshes the list from the register address and LSB
-            ' before the list opens.
-            If .f_regField.f_Name.StartsWith("lim") Then OBDEREN9101p1.refreshLimList(.f_regField.f_addr, .f_regField.f_Lsb)
+            ' before the list opens, and the selection is set back to the field's value.
+            If .f_regField.f_Name.StartsWith("lim") Then
+               OBDEREN9101p1.refreshLimList(.f_regField.f_addr, .f_regField.f_Lsb)
+               aComboBox.SelectedIndex = OBDEREN9101p1.limSetValue(.f_regField.f_Name, .f_regField.f_Value)
+            End If
             .Visible = False
 
             With aComboBox

@@ -1,11 +1,11 @@
 Public Class RegisterWindowTests
 
-    ' A quad the window does not know, and a generation-3 chip with measurements and a pending
-    ' detection interrupt.
+    ' A quad the window does not know, and a generation-3 chip with measurements, a pending
+    ' detection interrupt and port 3's high power limit from the rdis list.
     Private Const Board As String =
         "20 1B=64 43=3A 41=09" & vbLf &
         "24 1B=64 43=09 41=09 00=08 01=EC 02=11 04=11 12=AA 10=11 47=00 2C=5A 2E=10 2F=12 61=40" & vbLf &
-        "24 30=F4 31=01 32=80 33=12 36=15 37=15"
+        "24 30=F4 31=01 32=80 33=12 36=15 37=15 44=04 51=80 52=CA"
 
     ' The register interface as the wizard's logo opens it.
     Private Shared Function OpenedRegisterWindow() As OBDEREN9101p1
@@ -77,6 +77,21 @@ Public Class RegisterWindowTests
                 Assert.True(WaitFor(Function() m_address.registerRead(&H24, &H47) = &H10))
                 m_address.registerWrite(&H24, &H12, &H55)
                 Assert.True(WaitFor(Function() opmd1.f_label.Text = "01 opmd1=Manual"))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub LimitListOpensOnTheRegistersValueAndLeavingItWritesNothing()
+        RunUi(
+            Sub()
+                Dim window = Gen3Window()
+                Dim lim3 = Field(Of regFieldComboBox)(window, 82, 0)
+                Assert.True(WaitFor(Function() lim3.f_label.Text.StartsWith("CAh")), lim3.f_label.Text)
+                ClickOn(lim3.f_label)
+                Assert.Equal("CAh   iLIM = 956mA", lim3.Text)
+                Raise(Of Control)(lim3, "OnLeave", EventArgs.Empty)
+                Pump(600)
+                Assert.Equal(&HCA, m_address.registerRead(&H24, &H52))
             End Sub)
     End Sub
 
