@@ -85,6 +85,18 @@ Public Class PortDialogTests
     End Sub
 
     <Fact>
+    Public Sub PowerOnBothWithAutoclassShowsThePdsAutoclassPower()
+        WithPortActions(Detected & " 4A=00 4E=6D",
+            Sub(dialog)
+                Assert.True(dialog.chk_AcsReqP.Checked)
+                dialog.b_OnBoth.PerformClick()
+                Assert.Contains("Physical Layer Autoclass was requested by PD", dialog.rtbCmdLog.Text)
+                Assert.Equal("9.72W", dialog.lAcsPower.Text)
+            End Sub)
+        Assert.Equal(19, m_address.registerRead(&H20, &H76))
+    End Sub
+
+    <Fact>
     Public Sub PowerOnAnAlreadyPoweredChannelSaysSoAndWritesNothing()
         WithPortActions(Detected,
             Sub(dialog)

@@ -79,6 +79,7 @@ Public Class SuperPdTests
                 Assert.Equal(128, m_address.registerRead(&H45, &H26))
                 tool.bReadAll.PerformClick()
                 Assert.Equal("5 - Lo", Cell(tool, 0, "Cls"))
+                Assert.True({0, 1, 5}.All(Function(row) CBool(Cell(tool, row, "PdEn"))))
                 Assert.False(Cell(tool, 0, "DualSig"))
                 tool.bAllDSClass2.PerformClick()
                 Assert.Equal(4, m_address.registerRead(&H41, &H22))

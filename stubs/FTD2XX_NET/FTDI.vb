@@ -1,6 +1,8 @@
 ' Stand-in for the FTDI D2XX driver class FTD2XX_NET.FTDI and for the DC590B USB-to-I2C board with
 ' the chips on its I2C bus. It is not the vendor's driver: it keeps a register file for each chip
-' named in a board file and answers the DC590B command text that the program sends.
+' named in a board file and answers the DC590B command text that the program sends. A few writes
+' get the reaction the program waits for: firmware download status, clear-on-read events, power
+' push buttons, autoclass measurements and super PD setcontrols.
 '
 ' Board file: one line per chip (or several), the 7-bit address in hex, then register=value pairs in
 ' hex; # starts a comment. The file named by the environment variable VALRORO_BOARD is used, else
@@ -221,11 +223,21 @@ Namespace FTD2XX_NET
                         If onBit Then SetChannel(regs, port, 0, True)
                         If highBit Then SetChannel(regs, port, 1, True)
                     End If
+                    ' A port turned on whose PD asked for autoclass (hpstatN bit 0), with autoclass
+                    ' not disabled (hpfeatN bit 1), has its measurement (xpNmsb bit 6) done.
+                    If (onBit OrElse (highBit AndAlso reg = &H6E)) AndAlso (regs(&H45 + 5 * port) And 2) = 0 AndAlso (regs(&H49 + 5 * port) And 1) <> 0 Then
+                        regs(&H33 + 4 * port) = CByte(regs(&H33 + 4 * port) Or &H40)
+                    End If
                 Next
             ElseIf IsPse(chip) AndAlso reg >= &H45 AndAlso reg <= &H54 AndAlso (reg - &H45) Mod 5 = 0 AndAlso (value And 4) <> 0 Then
                 ' hpfeatN acs_req_l: the port's autoclass measurement (xpNmsb bit 6) reads as done.
                 Dim xpMsb As Integer = &H33 + 4 * ((reg - &H45) \ 5)
                 regs(xpMsb) = CByte(regs(xpMsb) Or &H40)
+            ElseIf chip >= &H40 AndAlso chip <= &H4F AndAlso reg = &H26 Then
+                ' Super PD setcontrols: setpden (bit 7) sets pden, bit 0 of pdcontrol (0x20), and
+                ' bits 0-5 set the same bits of overen (0x23).
+                If (value And &H80) <> 0 Then regs(&H20) = CByte(regs(&H20) Or 1)
+                regs(&H23) = CByte(regs(&H23) Or (value And &H3F))
             End If
             regs(reg) = value
         End Sub
