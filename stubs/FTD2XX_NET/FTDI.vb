@@ -153,7 +153,7 @@ Namespace FTD2XX_NET
             For Each chip As Integer In chips.Keys
                 If chip = address _
                     OrElse (address = &H30 AndAlso IsPse(chip)) _
-                    OrElse (address = &H3F AndAlso chip >= &H40 AndAlso chip <= &H4F) _
+                    OrElse (address = &H3F AndAlso IsSuperPd(chip)) _
                     OrElse (address >= &H50 AndAlso address <= &H57 AndAlso (address And 1) = 0 AndAlso (chip And &HFE) = address - &H10) Then
                     list.Add(chip)
                 End If
@@ -165,6 +165,15 @@ Namespace FTD2XX_NET
         Private Shared Function IsPse(ByVal chip As Integer) As Boolean
             Return chip >= &H20 AndAlso chip <= &H2F
         End Function
+
+        Private Shared Function IsSuperPd(ByVal chip As Integer) As Boolean
+            Return chip >= &H40 AndAlso chip <= &H4F
+        End Function
+
+        ' Marks a PSE port's autoclass measurement done: bit 6 of its xpNmsb.
+        Private Shared Sub AutoclassDone(ByVal regs() As Byte, ByVal port As Integer)
+            regs(&H33 + 4 * port) = CByte(regs(&H33 + 4 * port) Or &H40)
+        End Sub
 
         Private Shared Function AlertResponse() As String
             Dim list As New List(Of Integer)(chips.Keys)
@@ -224,16 +233,15 @@ Namespace FTD2XX_NET
                         If highBit Then SetChannel(regs, port, 1, True)
                     End If
                     ' A port turned on whose PD asked for autoclass (hpstatN bit 0), with autoclass
-                    ' not disabled (hpfeatN bit 1), has its measurement (xpNmsb bit 6) done.
+                    ' not disabled (hpfeatN bit 1), has its measurement done.
                     If (onBit OrElse (highBit AndAlso reg = &H6E)) AndAlso (regs(&H45 + 5 * port) And 2) = 0 AndAlso (regs(&H49 + 5 * port) And 1) <> 0 Then
-                        regs(&H33 + 4 * port) = CByte(regs(&H33 + 4 * port) Or &H40)
+                        AutoclassDone(regs, port)
                     End If
                 Next
             ElseIf IsPse(chip) AndAlso reg >= &H45 AndAlso reg <= &H54 AndAlso (reg - &H45) Mod 5 = 0 AndAlso (value And 4) <> 0 Then
-                ' hpfeatN acs_req_l: the port's autoclass measurement (xpNmsb bit 6) reads as done.
-                Dim xpMsb As Integer = &H33 + 4 * ((reg - &H45) \ 5)
-                regs(xpMsb) = CByte(regs(xpMsb) Or &H40)
-            ElseIf chip >= &H40 AndAlso chip <= &H4F AndAlso reg = &H26 Then
+                ' hpfeatN acs_req_l: the port's autoclass measurement reads as done.
+                AutoclassDone(regs, (reg - &H45) \ 5)
+            ElseIf IsSuperPd(chip) AndAlso reg = &H26 Then
                 ' Super PD setcontrols: setpden (bit 7) sets pden, bit 0 of pdcontrol (0x20), and
                 ' bits 0-5 set the same bits of overen (0x23).
                 If (value And &H80) <> 0 Then regs(&H20) = CByte(regs(&H20) Or 1)
