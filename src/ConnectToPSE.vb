@@ -414,9 +414,8 @@ Public Class ConnectToPSE
 
     Private Sub bLaunch_Click(sender As Object, e As EventArgs) Handles bLaunch.Click
         Me.Hide()
-        ' Always passes True for the third argument. Quick Launch instead derives it from the
-        ' entry text.
-        allMode.Show(cbI2CAddress.Tag, cbI2CAddress.Text, True)
+        ' Like Quick Launch, the third argument comes from the entry text.
+        allMode.Show(cbI2CAddress.Tag, cbI2CAddress.Text, cbI2CAddress.Text.Contains("4-pair"))
     End Sub
 
     Private Sub Label4_Click(sender As Object, e As EventArgs) Handles Label4.Click

@@ -88,7 +88,7 @@ Module DownloadUtility
 
         ' Polling is in 50 ms steps and stops only after timer exceeds the limit, so a 1000 ms
         ' limit allows up to 21 reads (timer 50 to 1050).
-        If timer > timeLimitms Then
+        If (readVal And mask) <> expected Then
             Return False
         Else
             Return True
@@ -177,6 +177,7 @@ Module DownloadUtility
                 ReDim packageBinary(_buffer - 1)
             ElseIf _buffer > packageMaxSize Then
                 doLog(tbStatus, tbAppend, "Package length (" & _buffer & ") greater than max package length (" & packageMaxSize & ")...")
+                Return False
             End If
 
             _stream.Read(packageBinary, 0, _buffer)

@@ -1024,6 +1024,8 @@ Public Class OBDEREN9101p1
 
       If (gPoeGeneration >= 2) Then
         gEnableAtRegisters = True
+      Else
+        gEnableAtRegisters = False
       End If
 
       aRegMap.lookupRegister(65).setEnable(gEnableAtRegisters)

@@ -302,7 +302,7 @@ Public Class PortControls
                 End If
             End While
 
-            If loopCount > 9000 Then
+            If ((PwrOnPbReg And (1 << s_portNo)) = 0) Then
                 rtbAppendLine(rtbCmdLog, "ERROR: Power On Timed Out")
             Else
                 'handle autoclass if input checkbox is checked
@@ -413,7 +413,7 @@ Public Class PortControls
             LogWrite(rtbCmdLog, 2, "xpNmsb[acs] clr: Autoclass request pending...")
         End While
 
-        If (loopCount >= 10000) Then
+        If ((reg And CByte(&H40)) = 0) Then
             rtbAppendLine(rtbCmdLog, "ERROR: Power On Timed Out")
             lAcsPower.Text = "Error"
             s_acsMeasVal = gcNA
@@ -486,8 +486,9 @@ Public Class PortControls
         ' This runs on every path, including timeout and the physical-layer case.
         reg = registerRead(s_chipNo, CByte(&H45 + (&H5 * s_portNo)))
         LogWrite(rtbCmdLog, 2, "Read  Chip 0x" & twoNibbleHex(s_chipNo) & " RegAddr: hpfeatN Data: " & twoNibbleHex(reg))
-        ' This clears bits 1 and 2 (0x06) and leaves the status lock bit 0 untouched.
-        reg = reg And (Not &H6)
+        ' This clears the request bit 2 (0x04) and leaves the status lock bit 0 and the
+        ' autoclass-disable bit 1 untouched.
+        reg = reg And (Not &H4)
         registerWrite(s_chipNo, CByte(&H45 + (&H5 * s_portNo)), reg)
         LogWrite(rtbCmdLog, 2, "Write Chip 0x" & twoNibbleHex(s_chipNo) & " RegAddr: hpfeatN Data: " & twoNibbleHex(reg))
         Me.Cursor = Cursors.Default
@@ -984,9 +985,8 @@ Public Class PortControls
 
     'Name: SetPortControls - Applies the desired configuration to the hardware based upon the GUI setup
     Private Sub SetPortControls()
-        ' Only hpmdN and tlimN are read back and modified. cutN, limN and pcut4pN start at 0 and
-        ' are written unconditionally below, so any of them whose control is disabled is written
-        ' as 0.
+        ' All five registers are read back first, so one whose control is disabled is written
+        ' back unchanged.
         Dim hpmdn As Byte = 0
         Dim hpmdnReg As Byte = CByte(&H46 + (&H5 * s_portNo))
         Dim cutn As Byte = 0
@@ -1000,12 +1000,18 @@ Public Class PortControls
         Dim temp As Byte = 0
         Dim pcta As New m_address.i2cGroup
 
-        'Read value of hbmdn and tlimn
+        'Read value of hbmdn, tlimn, cutn, limn and pcut4pn
         pcta.addRegisterRead(s_chipNo, hpmdnReg)
         pcta.addRegisterRead(s_chipNo, tlimnReg)
+        pcta.addRegisterRead(s_chipNo, cutnReg)
+        pcta.addRegisterRead(s_chipNo, limnReg)
+        pcta.addRegisterRead(s_chipNo, pcut4pnReg)
         pcta.Execute()
         hpmdn = pcta.PopByte
         tlimn = pcta.PopByte
+        cutn = pcta.PopByte
+        limn = pcta.PopByte
+        pcut4pn = pcta.PopByte
 
         'Add stuff as appropriate
         LogWrite(rtbCmdLog, 2, Environment.NewLine & "-----------------------------------------------")

@@ -490,10 +490,10 @@ Public Class allMode
                                         If Not s_PSEAllocPwrLutDS.TryGetValue(pwrAllocCode, .lPseAllocPwr1B.Text) Then
                                             .lPseAllocPwr1B.Text = gcNA
                                             rtbAppendLine(rtbLog, "      Disconnecting, click [Re-connect]...")
-                                            bReconnect.BackColor = gcColorRwAlarmSet
                                             tbI2CAddress.Text = "Not connected"
                                             s_ioError = True
                                             resetDialogBoxes()
+                                            bReconnect.BackColor = gcColorRwAlarmSet
                                             Return
                                         End If
                                     Else
@@ -976,7 +976,7 @@ Public Class allMode
             LogMacroEvent("End Dump")
 
             FTDImodule.FTDIfreeSemaphore()
-            PollTimer.Start()
+            If Not s_ioError Then PollTimer.Start()
         End If
     End Sub
 
@@ -1018,6 +1018,7 @@ Public Class allMode
     ''' Closing this form ends the application unless the connection form is on screen.
     ''' </summary>
     Private Sub allMode_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
+        RemoveHandler Microsoft.Win32.SystemEvents.PowerModeChanged, AddressOf PowerModeChanged
         If Not ConnectToPSE.Visible And e.CloseReason <> CloseReason.ApplicationExitCall Then
             Application.Exit()
         End If

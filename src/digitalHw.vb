@@ -1510,7 +1510,7 @@ Module digitalHw
     Public Const ord_dbgBreakState_fvDet As Integer = 7 '#bit7
     Public Const msk_dbgBreakState_fvDet As Integer = &H80
     Public Const ord_dbgBreakState_procState As Integer = 0 '#bit5:0
-    Public Const msk_dbgBreakState_procState As Integer = &H3
+    Public Const msk_dbgBreakState_procState As Integer = &H3F
 
     '246  #dbgBreakCtl
     Public Const dbgBreakCtl As Integer = 246

@@ -24,11 +24,11 @@ Public Class i2cExecute
 
         'Parse command
         cmdSplit = Split(cmdText, " - ")
+        ' A line with fewer than seven " - " separated fields gets empty ones, which read as 0.
+        ReDim Preserve cmdSplit(Math.Max(cmdSplit.Length, 7) - 1)
 
         'Extract test data - just to make things more readable
         transType = Trim(cmdSplit(0))
-        ' Every line, Wait included, needs at least seven " - " separated fields, or indexing
-        ' fails.
         readWrite = Trim(cmdSplit(1))
         chip = hexStringToByte(cmdSplit(2))
         regAddress = hexStringToByte(cmdSplit(3))
@@ -75,7 +75,7 @@ Public Class i2cExecute
         If readWrite = "RdVer" Then
             ' A mismatch does not stop the run. Because the status is no longer "Running...", the
             ' run is not reported as passed.
-            If (readByte And maskData) <> (expData And maskData) Then
+            If (readByte And maskData) <> (expData And maskData) And tbStatus.Text <> "Aborted" Then
                 tbStatus.Text = "Mismatch"
                 tbStatus.Refresh()
             End If

@@ -51,8 +51,8 @@ Public Class portMode
         For Each keyString As String In s_pseOpmdDict.Keys
             cb_Opmd.Items.Add(keyString)
         Next
-        ' Each SelectedIndex assignment raises selectionHandler, which performs an I2C read of
-        ' register 27.
+        ' Each SelectedIndex assignment raises selectionHandler, which checks the I2C link only
+        ' once the form has been shown.
         cb_Opmd.SelectedIndex = 0
         For Each keyString As String In s_pseLegacyDict.Keys
             cb_Legacy.Items.Add(keyString)
@@ -94,6 +94,7 @@ Public Class portMode
             registerSetBit(s_chipNo, 69 + 5 * s_portNo, 1)
             rtbAppendLine(rtbCmdLog, "Set status lock for duration of form operation:")
             chk_LogModeVerbose.Checked = s_logMode
+            s_isStarted = True
             GetPortControls(True)
         End If
     End Sub
@@ -251,6 +252,7 @@ Public Class portMode
                                                                            cb_MaxPwrSS.SelectedIndexChanged, cb_MaxPwrDS.SelectedIndexChanged,
                                                                            cb_atMode.SelectedIndexChanged
         Dim i2cReadVal As Byte
+        If Not s_isStarted Then Return
         i2cReadVal = registerRead(s_chipNo, 27)
 
         If i2cReadVal <> &H64 Then

@@ -176,7 +176,7 @@ Module regData
         regString.Add("	mconf	mconf					0	g		17h	R/W	17h	R/W	17h	R/W	-					0		Miscellaneous Configuration, R/W. Controls the _INT pin and the affect of the _MSD pin on each port.  Also configures fast port readback and detect-on-change reporting.")
         regString.Add("	intena			7	7		0				R/W								1	1			Interrupt pin enable. When this bit is cleared the _INT pin will be high impedance regardless of the state of registers 00h and 01h.")
         regString.Add("	detchg			6	6		0				R/W								0	0			When this bit is set, detect events are generated only when the result is different from the last detect result on that port. " & vbCrLf & "When this bit is cleared, a port's bit the detevn register is set everytime the PSE performs detection on that port.")
-        regString.Add("	reserved			5	5		0			R/W									1	1			To emulate the OBDEREN4259 this bit is set by default. It has no effect.")
+        regString.Add("	reserved			5	5		0				R/W								1	1			To emulate the OBDEREN4259 this bit is set by default. It has no effect.")
         regString.Add("	msdmsk4			3	3		0	4			R/W								0	0			_MSD pin mask, port 4. When this bit is set pulling the _MSD Pin low will reset port 4.")
         regString.Add("	msdmsk3			2	2		0	3			R/W								0	0			_MSD pin mask, port 3. When this bit is set pulling the _MSD Pin low will reset port 3.")
         regString.Add("	msdmsk2			1	1		0	2			R/W								0	0			_MSD pin mask, port 2. When this bit is set pulling the _MSD Pin low will reset port 2.")

@@ -858,6 +858,7 @@ Module regModule
          ' is 466 pixels wide and advances 416.
          Me.Size = New Size(gcRegBitWidth * (MSBit - LSBit + 1) + 6 * (MSBit - LSBit), gcRegDescHeight)
          Me.Location = New Point(f_regRegister.f_regMap.locX, f_regRegister.f_regMap.locY)
+         Me.Scale(f_regRegister.f_regMap.scaleF)
          f_regRegister.f_regMap.incrementLocX(MSBit - LSBit + 1)
 
          AddHandler MyBase.Enter, AddressOf regFieldTextBox_Enter
@@ -881,11 +882,11 @@ Module regModule
       Public Sub regFieldTextBox_Leave(sender As Object, e As EventArgs)
          With CType(sender, regFieldTextBox)
             If .f_regField.f_rwType <> "RO" Then
-               ' The text is parsed as hex with Val, and text with no valid hex digits gives 0. A
-               ' result outside 0..255 does not fit the Byte f_Value and raises an overflow
-               ' exception.
-               If .f_regField.f_Value <> Val("&H" & .Text) Then
-                  .f_regField.f_Value = Val("&H" & .Text)
+               ' The text is parsed as hex with Val, and text with no valid hex digits gives 0. Only
+               ' the field's own low bits are kept, so 1FF in a 4-bit field gives F.
+               Dim fieldMask As Long = (1 << (.f_regField.f_Msb - .f_regField.f_Lsb + 1)) - 1
+               If .f_regField.f_Value <> (CLng(Val("&H" & .Text)) And fieldMask) Then
+                  .f_regField.f_Value = CLng(Val("&H" & .Text)) And fieldMask
                   .f_regRegister.setWriteBits(.f_regField.f_Value, .f_regField.f_Msb, .f_regField.f_Lsb)
 
                End If

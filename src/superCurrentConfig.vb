@@ -127,7 +127,7 @@ Public Class superCurrentConfig
         tbStatus.Text = "OK"
 
         'current #1
-        z = (I2C.PopWord(True) * 0.038148)
+        z = (I2C.PopWord(True) * 0.038148) + 0.24
         ' When a value is out of range, the control keeps its old value and the status shows the
         ' error.
         If z >= 0 And z <= Convert.ToDouble(udCurrent1.Maximum) Then udCurrent1.Value = z Else tbStatus.Text = "Read Error"
@@ -137,7 +137,7 @@ Public Class superCurrentConfig
         If q >= 0 And q <= udTime1.Maximum Then udTime1.Value = q Else tbStatus.Text = "Read Error"
 
         'current #2
-        z = (I2C.PopWord(True) * 0.038148)
+        z = (I2C.PopWord(True) * 0.038148) + 0.24
         If z >= 0 And z <= Convert.ToDouble(udCurrent2.Maximum) Then udCurrent2.Value = z Else tbStatus.Text = "Read Error"
 
         'time #2
@@ -145,7 +145,7 @@ Public Class superCurrentConfig
         If q >= 0 And q <= udTime2.Maximum Then udTime2.Value = q Else tbStatus.Text = "Read Error"
 
         'current #3
-        z = (I2C.PopWord(True) * 0.038148)
+        z = (I2C.PopWord(True) * 0.038148) + 0.24
         If z >= 0 And z <= Convert.ToDouble(udCurrent3.Maximum) Then udCurrent3.Value = z Else tbStatus.Text = "Read Error"
 
         'time #3

@@ -13,7 +13,7 @@ Module utilities
 
     'Version that works with long registers
     Public Function testBitLong(ByRef register As Integer, ByRef bit As Short) As Boolean
-        Dim mask As Integer = 2 ^ bit
+        Dim mask As Integer = 1 << bit
         If (mask And register) = 0 Then
             Return False
         Else

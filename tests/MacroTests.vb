@@ -71,6 +71,7 @@ Public Class MacroTests
         RunMacro("// set detena" & vbLf &
                  "Normal     - Write - 20 - 14 - 0F -    -    -   " & vbLf &
                  "Wait       -    50 -    -    -    -    -    -   " & vbLf &
+                 "Wait - 10" & vbLf &
                  "Normal     - RdVer - 20 - 14 - 00 - 0F - FF - 00",
             Sub(runner)
                 Assert.Equal("Passed!", runner.tbStatus.Text)

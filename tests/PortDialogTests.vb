@@ -68,6 +68,11 @@ Public Class PortDialogTests
         Assert.Equal(&H6A, m_address.registerRead(&H20, &H4B))
         Assert.Equal(20, m_address.registerRead(&H20, &H76))
         Assert.Equal(&H20, m_address.registerRead(&H20, &H1E))
+        ' In Auto mode the limit controls are off, and Apply keeps what the chip holds.
+        WithPortActions("20 12=0C", Sub(dialog) dialog.b_Apply.PerformClick())
+        Assert.Equal(&H62, m_address.registerRead(&H20, &H4C))
+        Assert.Equal(&HC0, m_address.registerRead(&H20, &H4D))
+        Assert.Equal(&H30, m_address.registerRead(&H20, &H76))
     End Sub
 
     <Fact>
@@ -109,13 +114,13 @@ Public Class PortDialogTests
 
     <Fact>
     Public Sub ManualAutoclassMeasuresAndSetsThePowerCut()
-        WithPortActions(Powered,
+        WithPortActions(Powered & " 4A=02",
             Sub(dialog)
                 dialog.b_AcsReqL.PerformClick()
                 Assert.Equal("Power = 9.72W", dialog.lAcsPower.Text)
             End Sub)
         Assert.Equal(19, m_address.registerRead(&H20, &H76))
-        Assert.Equal(0, m_address.registerRead(&H20, &H4A) And &H6)
+        Assert.Equal(2, m_address.registerRead(&H20, &H4A) And &H6)     ' request cleared, autoclass still disabled
     End Sub
 
     <Fact>
@@ -171,6 +176,17 @@ Public Class PortDialogTests
                     End Sub)
                 dashboard.bPortMode2.PerformClick()
                 check()
+                ' A link that stops answering is reported once, when the dialog opens.
+                m_address.registerWrite(&H20, &H1B, 0)
+                Dim messages As New List(Of String)
+                OnModal(Function(box)
+                            If TypeOf box Is portMode Then Return False
+                            messages.Add(MessageText(box))
+                            box.Close()
+                            Return False
+                        End Function)
+                dashboard.bPortMode2.PerformClick()
+                Assert.Equal({"Form disabled due to I2C error!"}, messages)
             End Sub)
     End Sub
 

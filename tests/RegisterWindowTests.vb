@@ -136,6 +136,7 @@ Public Class RegisterWindowTests
                 Assert.True(WaitFor(Function() window.lVP2.Text = "Port 2 Class Current = 1170.02mA"), window.lVP2.Text)
                 window.cbI2CAddress.SelectedIndex = 0
                 Assert.True(WaitFor(Function() window.lTemperature.Text = "Gen 4 feature..."))
+                Assert.False(window.gbPortVoltage.Enabled)
             End Sub)
     End Sub
 

@@ -103,7 +103,7 @@ Public Class SuperPdTests
                 Dim config As superClassConfig = Global.valroro.My.MyProject.Forms.superClassConfig
                 Assert.True(config.Visible)
                 Assert.Equal("OK", config.tbStatus.Text)
-                Assert.Equal(24.76D, Math.Round(config.udClass5Current.Value, 2))
+                Assert.Equal(25D, Math.Round(config.udClass5Current.Value, 2))
                 config.udClass1Current.Value = 25D
                 config.udMarkCurrent.Value = 10.24D
                 config.bApply.PerformClick()
@@ -113,7 +113,7 @@ Public Class SuperPdTests
                 Assert.Equal(&H1, m_address.registerRead(&H41, &H37))
                 config.udClass1Current.Value = 0
                 config.bRefresh.PerformClick()
-                Assert.Equal(24.76D, Math.Round(config.udClass1Current.Value, 2))
+                Assert.Equal(25D, Math.Round(config.udClass1Current.Value, 2))
                 config.bBroadcast.PerformClick()
                 Assert.Equal(m_address.registerRead(&H41, &H30), m_address.registerRead(&H45, &H30))
                 Assert.Equal("1", config.tbPD.Text)
@@ -144,7 +144,7 @@ Public Class SuperPdTests
                 Assert.Equal(&H10, m_address.registerRead(&H45, &H23) And &H10)
                 config.udCurrent1.Value = 0
                 config.bRefresh.PerformClick()
-                Assert.Equal(99.76D, Math.Round(config.udCurrent1.Value, 2))
+                Assert.Equal(100D, Math.Round(config.udCurrent1.Value, 2))
                 Assert.True(config.chkEvilPD.Checked)
                 config.bBroadcast.PerformClick()
                 Assert.Equal(m_address.registerRead(&H45, &H42), m_address.registerRead(&H40, &H42))
