@@ -1281,16 +1281,16 @@ Module digitalHw
     Public Const ord_psecap_4ppwr As Integer = 0 '#bit0
     Public Const msk_psecap_4ppwr As Integer = &H1
 
-    '112  #lfaultp1fewa
-    Public Const lfaultp1fewa As Integer = 112
+    '112  #lfaultp1
+    Public Const lfaultp1 As Integer = 112
     ''' <summary>
     ''' Fault type b fills the high nibble and fault type a the low nibble. All four lfault
     ''' registers use this split and sit at 112 + port - 1.
     ''' </summary>
     Public Const ord_lfaultp1_fault_type_b As Integer = 4 '#bit7:4
-    Public Const msk_lfaultp1feaw_fault_type_b As Integer = &HF0
+    Public Const msk_lfaultp1_fault_type_b As Integer = &HF0
     Public Const ord_lfaultp1_fault_type_a As Integer = 0 '#bit3:0
-    Public Const msk_lfaultp1fewa_fault_type_a As Integer = &HF
+    Public Const msk_lfaultp1_fault_type_a As Integer = &HF
 
     '113  #lfaultp2
     Public Const lfaultp2 As Integer = 113
