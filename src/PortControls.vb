@@ -228,7 +228,7 @@ Public Class PortControls
     'Required(sender): name - string - b_OnA, _OnB, _OnBoth
     Private Sub PowerOnHandler(ByVal sender As Object, ByVal e As System.EventArgs) Handles b_OnA.Click, b_OnB.Click, b_OnBoth.Click
         Dim reg As Byte
-        Dim PwrOnPbReg As Byte
+        Dim pwrEvnReg As Byte
         Dim PwrBit As Byte
         Dim pwrStatBadA, pwrStatBadB As Boolean
         Dim loopCount As Int32 = 0
@@ -254,9 +254,9 @@ Public Class PortControls
         Else
             'read pwrevn and look for bad channel bit
             'If already set then instruct user to read status.
-            PwrOnPbReg = registerRead(s_chipNo, &H2)
-            rtbAppendLine(rtbCmdLog, "Read  Chip 0x" & twoNibbleHex(s_chipNo) & " RegAddr: pwrevn  Data: " & twoNibbleHex(PwrOnPbReg))
-            If ((PwrOnPbReg And (1 << s_portNo)) <> 0) Then
+            pwrEvnReg = registerRead(s_chipNo, &H2)
+            rtbAppendLine(rtbCmdLog, "Read  Chip 0x" & twoNibbleHex(s_chipNo) & " RegAddr: pwrevn  Data: " & twoNibbleHex(pwrEvnReg))
+            If ((pwrEvnReg And (1 << s_portNo)) <> 0) Then
                 rtbAppendLine(rtbCmdLog, "Power Event is already set ")
                 rtbAppendLine(rtbCmdLog, " -- Close this window ")
                 rtbAppendLine(rtbCmdLog, " -- Return to main status window to view power on success/fail status")
@@ -289,9 +289,9 @@ Public Class PortControls
                 'Pause on 1 second
                 System.Threading.Thread.Sleep(1000)
                 loopCount += 1000
-                PwrOnPbReg = registerRead(s_chipNo, &H2)
-                LogWrite(rtbCmdLog, 2, "Read  Chip 0x" & twoNibbleHex(s_chipNo) & " RegAddr: pwrevn  Data: " & twoNibbleHex(PwrOnPbReg))
-                If ((PwrOnPbReg And (1 << s_portNo)) <> 0) Then
+                pwrEvnReg = registerRead(s_chipNo, &H2)
+                LogWrite(rtbCmdLog, 2, "Read  Chip 0x" & twoNibbleHex(s_chipNo) & " RegAddr: pwrevn  Data: " & twoNibbleHex(pwrEvnReg))
+                If ((pwrEvnReg And (1 << s_portNo)) <> 0) Then
                     'New power was saved
                     rtbAppendLine(rtbCmdLog, "Power On Complete")
                     rtbAppendLine(rtbCmdLog, " -- Close this window ")
@@ -302,7 +302,7 @@ Public Class PortControls
                 End If
             End While
 
-            If ((PwrOnPbReg And (1 << s_portNo)) = 0) Then
+            If ((pwrEvnReg And (1 << s_portNo)) = 0) Then
                 rtbAppendLine(rtbCmdLog, "ERROR: Power On Timed Out")
             Else
                 'handle autoclass if input checkbox is checked
@@ -345,9 +345,9 @@ Public Class PortControls
 
     'Name: processAutoclass - Performs all autoclass actions required
     'Description: allow handling of manual or automated Autoclass requests
-    'Required: note byte
+    'Required: isPhysicalLayer Boolean
     Private Sub processAutoclass(ByVal isPhysicalLayer As Boolean)
-        Dim note As Byte
+        Dim requestBit As Byte
         Dim loopCount As Int32 = 0
         Dim reg, temp, tempMsb As Byte
         Dim acsCode As Integer
@@ -363,7 +363,7 @@ Public Class PortControls
             ''''''''''''''''''''''''''''''''''''''''
             ' type 1 or type 2 powered PD detected
             'request autoclass (physical layer)
-            note = &H2
+            requestBit = &H2
         Else
             '''''''''''''''''''''''''''''''''''''''
             ' handle manual autoclass actions
@@ -388,10 +388,10 @@ Public Class PortControls
             LogWrite(rtbCmdLog, 2, "Setting LLDP Autoclass Request bit")
             ' Bit 2 (0x04) of hpfeatN requests manual autoclass. The read-modify-write keeps the
             ' lock bit 0 and the autoclass-disable bit 1.
-            note = &H4
+            requestBit = &H4
             reg = registerRead(s_chipNo, CByte(&H45 + (&H5 * s_portNo)))
             LogWrite(rtbCmdLog, 2, "Read  Chip 0x" & twoNibbleHex(s_chipNo) & " RegAddr: hpfeatN Data: " & twoNibbleHex(reg))
-            reg = reg Or note
+            reg = reg Or requestBit
             registerWrite(s_chipNo, CByte(&H45 + (&H5 * s_portNo)), reg)
             LogWrite(rtbCmdLog, 2, "Write Chip 0x" & twoNibbleHex(s_chipNo) & " RegAddr: hpfeatN Data: " & twoNibbleHex(reg))
         End If
@@ -432,10 +432,10 @@ Public Class PortControls
             acsCode = acsCode + (tempMsb And &H3F) * 256
             ' The scale is 0.0337635328 W per count, so 288 counts give 9.72 W. The 14-bit maximum
             ' of 16383 gives about 553 W.
-            pPortW = 0.0337635328 * acsCode
+            pPortW = gcWattsPerLSB * acsCode
 
             'display autoclass measurement
-            lAcsPower.Text = "Power = " & (0.0337635328 * acsCode).ToString("#,###0.00") & "W"
+            lAcsPower.Text = "Power = " & (gcWattsPerLSB * acsCode).ToString("#,###0.00") & "W"
             rtbAppendLine(rtbCmdLog, "Measured Autoclass " & lAcsPower.Text)
 
             '''''''''''''''''''''
@@ -478,7 +478,7 @@ Public Class PortControls
             ud_Pcut.Value = CInt(temp) * sc_pcut4p_increment
             ud_Pcut.Refresh()
             ' The stored value omits the "Power = " prefix shown in the label.
-            s_acsMeasVal = (0.0337635328 * acsCode).ToString("#,###0.00") & "W"
+            s_acsMeasVal = (gcWattsPerLSB * acsCode).ToString("#,###0.00") & "W"
         End If
 
         'Manual Autoclass requires a slight cleanup
@@ -532,7 +532,7 @@ Public Class PortControls
 
     'Name: bPowerOffBoth_Click - The event for b_PowerOffBoth
     Private Sub bPowerOffBoth_Click(sender As Object, e As EventArgs) Handles b_PowerOffBoth.Click
-        Dim note As Byte
+        Dim pbBits As Byte
 
         'Disable power up controls in the GUI
         b_OnA.Enabled = False
@@ -541,18 +541,18 @@ Public Class PortControls
         b_PowerOffBoth.Enabled = False
 
         'Clear the power on bits
-        note = CByte(16 << s_portNo)
+        pbBits = CByte(16 << s_portNo)
         ' This writes 16<<port to 0x19, then 17<<port to 0x18; port 1 gives 0x20, then 0x22.
-        registerWrite(s_chipNo, &H19, note)
+        registerWrite(s_chipNo, &H19, pbBits)
         rtbAppendLine(rtbCmdLog, Environment.NewLine & "Powering off port (both channels)" & Environment.NewLine)
-        rtbAppendLine(rtbCmdLog, "Wrote Chip 0x" & twoNibbleHex(s_chipNo) & " RegAddr: pwrpb   Data: " & twoNibbleHex(note))
+        rtbAppendLine(rtbCmdLog, "Wrote Chip 0x" & twoNibbleHex(s_chipNo) & " RegAddr: pwrpb   Data: " & twoNibbleHex(pbBits))
 
 
-        note = CByte(17 << s_portNo)
+        pbBits = CByte(17 << s_portNo)
         ' The second write restarts detection and classification on the port.
-        registerWrite(s_chipNo, &H18, note)
+        registerWrite(s_chipNo, &H18, pbBits)
         rtbAppendLine(rtbCmdLog, "Re-enabling det/class")
-        rtbAppendLine(rtbCmdLog, "Wrote Chip 0x" & twoNibbleHex(s_chipNo) & " RegAddr: detpb   Data: " & twoNibbleHex(note))
+        rtbAppendLine(rtbCmdLog, "Wrote Chip 0x" & twoNibbleHex(s_chipNo) & " RegAddr: detpb   Data: " & twoNibbleHex(pbBits))
 
         rtbAppendLine(rtbCmdLog, " -- Close this window ")
         rtbAppendLine(rtbCmdLog, " -- Return to main status window to view detection/classification status")
@@ -669,7 +669,7 @@ Public Class PortControls
     Private Sub GetPortStatus() Handles PwrStatTimer.Tick
         ' Reads queued in an i2cGroup run in one Execute, and PopByte returns them in the order
         ' added. The five pops below must match the five adds.
-        Dim ppag As New m_address.i2cGroup
+        Dim statusGroup As New m_address.i2cGroup
         Dim reg As Byte
         Dim detReg As Byte
         Dim detRegA As Byte
@@ -690,36 +690,36 @@ Public Class PortControls
             Me.Close()
         Else
             'Read the hw into the array.
-            ppag.addRegisterRead(s_chipNo, CByte(&HC + s_portNo))
-            ppag.addRegisterRead(s_chipNo, CByte(&H64 + (s_portNo << 1))) 'chASta, chBSta
-            ppag.addRegisterRead(s_chipNo, CByte(&H65 + (s_portNo << 1))) 'chAPsta, chBPsta
-            ppag.addRegisterRead(s_chipNo, CByte(&H49 + (&H5 * s_portNo)))
-            ppag.addRegisterRead(s_chipNo, CByte(&H6C + (s_portNo >> 1))) 'pgstat[3:0], pgstat[7:4]
-            ppag.Execute()
+            statusGroup.addRegisterRead(s_chipNo, CByte(&HC + s_portNo))
+            statusGroup.addRegisterRead(s_chipNo, CByte(&H64 + (s_portNo << 1))) 'chASta, chBSta
+            statusGroup.addRegisterRead(s_chipNo, CByte(&H65 + (s_portNo << 1))) 'chAPsta, chBPsta
+            statusGroup.addRegisterRead(s_chipNo, CByte(&H49 + (&H5 * s_portNo)))
+            statusGroup.addRegisterRead(s_chipNo, CByte(&H6C + (s_portNo >> 1))) 'pgstat[3:0], pgstat[7:4]
+            statusGroup.Execute()
 
             'Pop the values in order, updating GUI summary as we go.
-            detReg = ppag.PopByte()
-            detRegA = ppag.PopByte()
-            detRegB = ppag.PopByte()
-            clsBits = ppag.PopByte()
-            pwrBits = ppag.PopByte()
+            detReg = statusGroup.PopByte()
+            detRegA = statusGroup.PopByte()
+            detRegB = statusGroup.PopByte()
+            clsBits = statusGroup.PopByte()
+            pwrBits = statusGroup.PopByte()
 
             '''''''''''''
             'Populate the top line channel from detReg
-            lDetectResult.Text = statpDetTextMapper(detReg And CType(&HF, Byte), True)
+            lDetectResult.Text = statpDetTextMapper(detReg And &HF, True)
             ' Tag holds the numeric class that computeAssignedClass reads through Convert.ToByte.
-            lClassResult.Text = statpClsTextMapper((detReg And CType(&HF, Byte)), (detReg And CType(&HF0, Byte)) >> 4, True)
-            lClassResult.Tag = statpClsNumMapper((detReg And CType(&HF, Byte)), (detReg And CType(&HF0, Byte)) >> 4, True)
-            _setBackColorBasedOnDetectionStatus(lDetectResult, detReg And CType(&HF, Byte))
+            lClassResult.Text = statpClsTextMapper((detReg And &HF), (detReg And &HF0) >> 4, True)
+            lClassResult.Tag = statpClsNumMapper((detReg And &HF), (detReg And &HF0) >> 4, True)
+            _setBackColorBasedOnDetectionStatus(lDetectResult, detReg And &HF)
 
-            lDetectResultA.Text = statpDetTextMapper(detRegA And CType(&HF, Byte), False)
-            lClassResultA.Text = statpClsTextMapper((detRegA And CType(&HF, Byte)), (detRegA And CType(&HF0, Byte)) >> 4, False)
-            lClassResultA.Tag = statpClsNumMapper((detRegA And CType(&HF, Byte)), (detRegA And CType(&HF0, Byte)) >> 4, False)
-            _setBackColorBasedOnDetectionStatus(lDetectResultA, detRegA And CType(&HF, Byte))
-            lDetectResultB.Text = statpDetTextMapper(detRegB And CType(&HF, Byte), False)
-            lClassResultB.Text = statpClsTextMapper((detRegB And CType(&HF, Byte)), (detRegB And CType(&HF0, Byte)) >> 4, False)
-            lClassResultB.Tag = statpClsNumMapper((detRegB And CType(&HF, Byte)), (detRegB And CType(&HF0, Byte)) >> 4, False)
-            _setBackColorBasedOnDetectionStatus(lDetectResultB, detRegB And CType(&HF, Byte))
+            lDetectResultA.Text = statpDetTextMapper(detRegA And &HF, False)
+            lClassResultA.Text = statpClsTextMapper((detRegA And &HF), (detRegA And &HF0) >> 4, False)
+            lClassResultA.Tag = statpClsNumMapper((detRegA And &HF), (detRegA And &HF0) >> 4, False)
+            _setBackColorBasedOnDetectionStatus(lDetectResultA, detRegA And &HF)
+            lDetectResultB.Text = statpDetTextMapper(detRegB And &HF, False)
+            lClassResultB.Text = statpClsTextMapper((detRegB And &HF), (detRegB And &HF0) >> 4, False)
+            lClassResultB.Tag = statpClsNumMapper((detRegB And &HF), (detRegB And &HF0) >> 4, False)
+            _setBackColorBasedOnDetectionStatus(lDetectResultB, detRegB And &HF)
 
             'Check the power good bits of each channel
             pwrStatGoodA = ((pwrBits And (16 << (2 * (s_portNo And 1)))) <> 0)
@@ -882,7 +882,7 @@ Public Class PortControls
     'Optional: isInit - A Boolean that inicates whether or not we are initializing the form
     Private Sub GetPortControls(Optional ByVal isInit As Boolean = False)
         Dim temp As Byte
-        Dim pcta As New m_address.i2cGroup
+        Dim controlGroup As New m_address.i2cGroup
 
 
         'Read opmd and disable/enable all disabled or enabled boxes
@@ -896,38 +896,38 @@ Public Class PortControls
         End If
 
         'Read Cntrl, Lim, Cut as a group
-        pcta.addRegisterRead(s_chipNo, CByte(&H45 + (&H5 * s_portNo))) 'hpfeatN
-        pcta.addRegisterRead(s_chipNo, CByte(&H46 + (&H5 * s_portNo))) 'hpmdN
-        pcta.addRegisterRead(s_chipNo, CByte(&H15)) 'lopmd3p
-        pcta.addRegisterRead(s_chipNo, CByte(&H1E + (s_portNo >> 1))) 'tlimN
-        pcta.addRegisterRead(s_chipNo, CByte(&H47 + (&H5 * s_portNo))) 'cutN
-        pcta.addRegisterRead(s_chipNo, CByte(&H48 + (&H5 * s_portNo))) 'limN
-        pcta.addRegisterRead(s_chipNo, CByte(&H75 + s_portNo)) 'pcut4pN
-        pcta.Execute()
+        controlGroup.addRegisterRead(s_chipNo, CByte(&H45 + (&H5 * s_portNo))) 'hpfeatN
+        controlGroup.addRegisterRead(s_chipNo, CByte(&H46 + (&H5 * s_portNo))) 'hpmdN
+        controlGroup.addRegisterRead(s_chipNo, CByte(&H15)) 'lopmd3p
+        controlGroup.addRegisterRead(s_chipNo, CByte(&H1E + (s_portNo >> 1))) 'tlimN
+        controlGroup.addRegisterRead(s_chipNo, CByte(&H47 + (&H5 * s_portNo))) 'cutN
+        controlGroup.addRegisterRead(s_chipNo, CByte(&H48 + (&H5 * s_portNo))) 'limN
+        controlGroup.addRegisterRead(s_chipNo, CByte(&H75 + s_portNo)) 'pcut4pN
+        controlGroup.Execute()
 
         'autoclass
-        temp = pcta.PopByte()
+        temp = controlGroup.PopByte()
         ' hpfeatN bit 1 disables physical-layer autoclass, so the box is checked when it is clear.
         chk_AcsReqP.Checked = ((temp And CByte(&H2)) = 0)
 
         'Read hpmdN as one byte
-        temp = pcta.PopByte()
+        temp = controlGroup.PopByte()
         ' In hpmdN, bit 1 is legacy, bits 5:3 are avail_pwr_ss and bits 7:6 are avail_pwr_ds.
         ' Codes with no dictionary key produce gcNA.
-        cb_Legacy.SelectedItem = DictGetKey_StringByte(s_pseLegacyDict, CByte((temp And CType(&H2, Byte)) >> 1))
+        cb_Legacy.SelectedItem = DictGetKey_StringByte(s_pseLegacyDict, CByte((temp And &H2) >> 1))
         cb_Legacy.Enabled = False
-        cb_MaxPwrSS.SelectedItem = DictGetKey_StringByte(s_pseAvailPwrSSDict, CByte((temp And CType(&H38, Byte)) >> 3))
-        cb_MaxPwrDS.SelectedItem = DictGetKey_StringByte(s_pseAvailPwrDSDict, CByte((temp And CType(&HC0, Byte)) >> 6))
+        cb_MaxPwrSS.SelectedItem = DictGetKey_StringByte(s_pseAvailPwrSSDict, CByte((temp And &H38) >> 3))
+        cb_MaxPwrDS.SelectedItem = DictGetKey_StringByte(s_pseAvailPwrDSDict, CByte((temp And &HC0) >> 6))
 
         'Read lopmd3p
-        temp = pcta.PopByte()
+        temp = controlGroup.PopByte()
         'detect mode features (4pvalid)
         cb_4pvalid.SelectedItem = DictGetKey_StringByte(s_pse4validDict, CByte((CInt(temp) And (16 << s_portNo)) >> (4 + s_portNo)))
         ' The 4pvalid bit for the port is at bit 4+port of lopmd3p; port 2 uses bit 6 (0x40).
         cb_4pvalid.Enabled = False
 
         'Read Tlim
-        temp = pcta.PopByte()
+        temp = controlGroup.PopByte()
         ' tlimN at 0x1E + port/2 has even ports in bits 3:0 and odd ports in bits 7:4. A field of
         ' 0xA shows as 17.10.
         If ((s_portNo And 1) <> 0) Then
@@ -940,27 +940,27 @@ Public Class PortControls
         ud_Tlim.Value = sc_tlim_increment * temp
 
         ' Since threshold values are per PD-signature, check for single-signature PD Class first
-        Dim temp4 As String
+        Dim sigFilter As String
         ' The filter string is the label suffix to exclude. Port detect code 15 (dual-signature,
         ' "See Channel Status") excludes the "SS" labels; otherwise the "DS" labels are excluded.
         ' This picks between cut entries that share a value, such as 98 for "Cl. 4/DS" and "Cl.
         ' 4/SS".
-        temp4 = "DS"
+        sigFilter = "DS"
         If ((registerRead(s_chipNo, CByte(&HC + s_portNo)) And CByte(&HF)) = 15) Then
-            temp4 = "SS"
+            sigFilter = "SS"
         End If
 
         'Read CUT, limit, dis levels
-        temp = pcta.PopByte()
+        temp = controlGroup.PopByte()
         ' cutN holds the cut code in bits 6:0 and the disconnect select in bit 7.
-        cb_Cut.SelectedItem = DictGetKey_StringByteFilterOut(s_pseCutThreshDict, CByte(temp And CType(&H7F, Byte)), temp4)
-        cb_Dis.SelectedItem = DictGetKey_StringByte(s_pseDisThreshDict, CByte((temp And CType(&H80, Byte)) >> 7))
+        cb_Cut.SelectedItem = DictGetKey_StringByteFilterOut(s_pseCutThreshDict, CByte(temp And &H7F), sigFilter)
+        cb_Dis.SelectedItem = DictGetKey_StringByte(s_pseDisThreshDict, CByte((temp And &H80) >> 7))
 
         'Read limit threshold
-        temp = pcta.PopByte()
-        cb_Lim.SelectedItem = DictGetKey_StringByteFilterOut(s_pseLimThreshDict, CByte(temp), temp4)
+        temp = controlGroup.PopByte()
+        cb_Lim.SelectedItem = DictGetKey_StringByteFilterOut(s_pseLimThreshDict, temp, sigFilter)
 
-        temp = pcta.PopByte()
+        temp = controlGroup.PopByte()
         ' This is an 8-bit code at 0.54 W, so the largest value, 255, shows as 137.70, equal to
         ' the spinner maximum.
         ud_Pcut.Value = sc_pcut4p_increment * temp
@@ -998,20 +998,20 @@ Public Class PortControls
         Dim pcut4pn As Byte = 0
         Dim pcut4pnReg As Byte = CByte(&H75 + s_portNo)
         Dim temp As Byte = 0
-        Dim pcta As New m_address.i2cGroup
+        Dim controlGroup As New m_address.i2cGroup
 
         'Read value of hbmdn, tlimn, cutn, limn and pcut4pn
-        pcta.addRegisterRead(s_chipNo, hpmdnReg)
-        pcta.addRegisterRead(s_chipNo, tlimnReg)
-        pcta.addRegisterRead(s_chipNo, cutnReg)
-        pcta.addRegisterRead(s_chipNo, limnReg)
-        pcta.addRegisterRead(s_chipNo, pcut4pnReg)
-        pcta.Execute()
-        hpmdn = pcta.PopByte
-        tlimn = pcta.PopByte
-        cutn = pcta.PopByte
-        limn = pcta.PopByte
-        pcut4pn = pcta.PopByte
+        controlGroup.addRegisterRead(s_chipNo, hpmdnReg)
+        controlGroup.addRegisterRead(s_chipNo, tlimnReg)
+        controlGroup.addRegisterRead(s_chipNo, cutnReg)
+        controlGroup.addRegisterRead(s_chipNo, limnReg)
+        controlGroup.addRegisterRead(s_chipNo, pcut4pnReg)
+        controlGroup.Execute()
+        hpmdn = controlGroup.PopByte
+        tlimn = controlGroup.PopByte
+        cutn = controlGroup.PopByte
+        limn = controlGroup.PopByte
+        pcut4pn = controlGroup.PopByte
 
         'Add stuff as appropriate
         LogWrite(rtbCmdLog, 2, Environment.NewLine & "-----------------------------------------------")
@@ -1062,13 +1062,13 @@ Public Class PortControls
         End If
 
         'Rewrite the registers as an i2c group.
-        pcta = New m_address.i2cGroup()
-        pcta.addRegisterWrite(s_chipNo, hpmdnReg, hpmdn)
-        pcta.addRegisterWrite(s_chipNo, cutnReg, cutn)
-        pcta.addRegisterWrite(s_chipNo, limnReg, limn)
-        pcta.addRegisterWrite(s_chipNo, tlimnReg, tlimn)
-        pcta.addRegisterWrite(s_chipNo, pcut4pnReg, pcut4pn)
-        pcta.Execute()
+        controlGroup = New m_address.i2cGroup()
+        controlGroup.addRegisterWrite(s_chipNo, hpmdnReg, hpmdn)
+        controlGroup.addRegisterWrite(s_chipNo, cutnReg, cutn)
+        controlGroup.addRegisterWrite(s_chipNo, limnReg, limn)
+        controlGroup.addRegisterWrite(s_chipNo, tlimnReg, tlimn)
+        controlGroup.addRegisterWrite(s_chipNo, pcut4pnReg, pcut4pn)
+        controlGroup.Execute()
         LogWrite(rtbCmdLog, 2, "Wrote Chip 0x" & twoNibbleHex(s_chipNo) & " RegAddr: hpmdN   Data: " & twoNibbleHex(hpmdn))
         LogWrite(rtbCmdLog, 2, "Wrote Chip 0x" & twoNibbleHex(s_chipNo) & " RegAddr: cutN    Data: " & twoNibbleHex(cutn))
         LogWrite(rtbCmdLog, 2, "Wrote Chip 0x" & twoNibbleHex(s_chipNo) & " RegAddr: limN    Data: " & twoNibbleHex(limn))

@@ -151,46 +151,46 @@ Public Class portMode
         ' The address is computed as Integer and narrowed to Byte, which throws OverflowException
         ' above 255.
         Dim regHpmdAddr As Byte = 70 + 5 * s_portNo
-        Dim regDetPbAddr As Byte = 69 + 5 * s_portNo
+        Dim regHpfeatAddr As Byte = 69 + 5 * s_portNo
 
-        Dim dt0Val As Byte
-        Dim dt1Val As Byte
-        Dim hpfeatNVal As Byte
+        Dim hpmdNVal As Byte
+        Dim detpbVal As Byte
+        Dim opmdVal As Byte
         Dim dconfVal As Byte
-        Dim atModeVal As Byte
+        Dim hpfeatNVal As Byte
         Dim updateI2C As New i2cGroup
 
         updateI2C.addRegisterRead(s_chipNo, 18)
         updateI2C.addRegisterRead(s_chipNo, 21)
         updateI2C.addRegisterRead(s_chipNo, regHpmdAddr)
-        updateI2C.addRegisterRead(s_chipNo, regDetPbAddr)
-        ' The pops below must follow this order: 18, 21, hpmd, detpb.
+        updateI2C.addRegisterRead(s_chipNo, regHpfeatAddr)
+        ' The pops below must follow this order: 18, 21, hpmd, hpfeat.
         updateI2C.Execute(Nothing)
 
         ' Keep current values of registers if not adjusting related bits
-        hpfeatNVal = updateI2C.PopByte()
+        opmdVal = updateI2C.PopByte()
         dconfVal = updateI2C.PopByte()
-        dt0Val = updateI2C.PopByte()
-        atModeVal = updateI2C.PopByte()
+        hpmdNVal = updateI2C.PopByte()
+        hpfeatNVal = updateI2C.PopByte()
 
         LogWrite(rtbCmdLog, 2, Environment.NewLine & "-----------------------------------------------")
         rtbAppendLine(rtbCmdLog, "Applying selected values...")
 
         'port mode
-        hpfeatNVal = hpfeatNVal And Not (3 << (2 * s_portNo))
-        hpfeatNVal = hpfeatNVal Or (s_pseOpmdDict(cb_Opmd.SelectedItem) << 2 * s_portNo)
+        opmdVal = opmdVal And Not (3 << (2 * s_portNo))
+        opmdVal = opmdVal Or (s_pseOpmdDict(cb_Opmd.SelectedItem) << 2 * s_portNo)
         rtbAppendLine(rtbCmdLog, "opmd:             " & cb_Opmd.SelectedItem)
-        dt1Val = 0
+        detpbVal = 0
         If cb_Opmd.SelectedItem Is "Semi-Auto" Or cb_Opmd.SelectedItem Is "Auto" Then
             ' 17 << port sets bit port and bit 4+port. Register 24 is written only when this is
             ' nonzero, which means only for Semi-Auto or Auto.
-            dt1Val = 17 << s_portNo
+            detpbVal = 17 << s_portNo
         End If
 
         ' legacy enable
         If cb_Legacy.Enabled Then
-            dt0Val = dt0Val And Not 2
-            dt0Val = dt0Val Or (s_pseLegacyDict(cb_Legacy.SelectedItem) << 1)
+            hpmdNVal = hpmdNVal And Not 2
+            hpmdNVal = hpmdNVal Or (s_pseLegacyDict(cb_Legacy.SelectedItem) << 1)
             LogWrite(rtbCmdLog, 2, "legen:            " & cb_Legacy.SelectedItem)
         End If
 
@@ -204,44 +204,44 @@ Public Class portMode
         ' max power, single sig protocol
         If cb_MaxPwrSS.Enabled Then
             ' Bits 3-5 (0x38) hold the SS class code, 0..5.
-            dt0Val = dt0Val And Not 56
-            dt0Val = dt0Val Or (s_pseAvailPwrSSDict(cb_MaxPwrSS.SelectedItem) << 3)
+            hpmdNVal = hpmdNVal And Not 56
+            hpmdNVal = hpmdNVal Or (s_pseAvailPwrSSDict(cb_MaxPwrSS.SelectedItem) << 3)
             LogWrite(rtbCmdLog, 2, "pse_avail_pwr_ss: " & cb_MaxPwrSS.SelectedItem)
         End If
 
         ' max power, dual sig protocol
         If cb_MaxPwrDS.Enabled Then
             ' Bits 6-7 (0xC0) hold a 2-bit class code.
-            dt0Val = dt0Val And Not 192
-            dt0Val = dt0Val Or (s_pseAvailPwrSSDict(cb_MaxPwrDS.SelectedItem) << 6)
+            hpmdNVal = hpmdNVal And Not 192
+            hpmdNVal = hpmdNVal Or (s_pseAvailPwrSSDict(cb_MaxPwrDS.SelectedItem) << 6)
             LogWrite(rtbCmdLog, 2, "pse_avail_pwr_ds: " & cb_MaxPwrDS.SelectedItem)
         End If
 
         ' at mode  
         If cb_atMode.Enabled Then
-            atModeVal = atModeVal And Not 16
-            atModeVal = atModeVal Or (s_pseAtModeDict(cb_atMode.SelectedItem) << 4)
+            hpfeatNVal = hpfeatNVal And Not 16
+            hpfeatNVal = hpfeatNVal Or (s_pseAtModeDict(cb_atMode.SelectedItem) << 4)
             LogWrite(rtbCmdLog, 2, "at_mode:            " & cb_atMode.SelectedItem)
         End If
 
         ' Execute I2C funtion calls
         updateI2C = New i2cGroup
-        updateI2C.addRegisterWrite(s_chipNo, 18, hpfeatNVal)
-        If dt1Val <> 0 Then
-            updateI2C.addRegisterWrite(s_chipNo, 24, dt1Val)
+        updateI2C.addRegisterWrite(s_chipNo, 18, opmdVal)
+        If detpbVal <> 0 Then
+            updateI2C.addRegisterWrite(s_chipNo, 24, detpbVal)
         End If
         updateI2C.addRegisterWrite(s_chipNo, 21, dconfVal)
-        updateI2C.addRegisterWrite(s_chipNo, regHpmdAddr, dt0Val)
-        updateI2C.addRegisterWrite(s_chipNo, regDetPbAddr, atModeVal)
+        updateI2C.addRegisterWrite(s_chipNo, regHpmdAddr, hpmdNVal)
+        updateI2C.addRegisterWrite(s_chipNo, regHpfeatAddr, hpfeatNVal)
         updateI2C.Execute(Nothing)
 
-        LogWrite(rtbCmdLog, 2, "Wrote Chip 0x" & twoNibbleHex(s_chipNo) & " RegAddr: opmd    Data: " & twoNibbleHex(hpfeatNVal))
-        If dt1Val <> 0 Then
-            LogWrite(rtbCmdLog, 2, "Wrote Chip 0x" & twoNibbleHex(s_chipNo) & " RegAddr: detpb   Data: " & twoNibbleHex(dt1Val))
+        LogWrite(rtbCmdLog, 2, "Wrote Chip 0x" & twoNibbleHex(s_chipNo) & " RegAddr: opmd    Data: " & twoNibbleHex(opmdVal))
+        If detpbVal <> 0 Then
+            LogWrite(rtbCmdLog, 2, "Wrote Chip 0x" & twoNibbleHex(s_chipNo) & " RegAddr: detpb   Data: " & twoNibbleHex(detpbVal))
         End If
         LogWrite(rtbCmdLog, 2, "Wrote Chip 0x" & twoNibbleHex(s_chipNo) & " RegAddr: dconf   Data: " & twoNibbleHex(dconfVal))
-        LogWrite(rtbCmdLog, 2, "Wrote Chip 0x" & twoNibbleHex(s_chipNo) & " RegAddr: hpmdN   Data: " & twoNibbleHex(dt0Val))
-        LogWrite(rtbCmdLog, 2, "Wrote Chip 0x" & twoNibbleHex(s_chipNo) & " RegAddr: hpfeatN   Data: " & twoNibbleHex(atModeVal))
+        LogWrite(rtbCmdLog, 2, "Wrote Chip 0x" & twoNibbleHex(s_chipNo) & " RegAddr: hpmdN   Data: " & twoNibbleHex(hpmdNVal))
+        LogWrite(rtbCmdLog, 2, "Wrote Chip 0x" & twoNibbleHex(s_chipNo) & " RegAddr: hpfeatN   Data: " & twoNibbleHex(hpfeatNVal))
     End Sub
 
     Private Sub b_Close_Click(sender As Object, e As EventArgs) Handles b_Close.Click
