@@ -199,18 +199,18 @@ Public Class ConnectToPSE
             ' launch calls use this Tag.
             cbI2CAddress.Tag = Val("&H" + activeSelection.Substring(0, 2))
             If Not activeSelection.Contains("Empty") Then
-                Dim bgrValue As Byte
-                Dim maxSoftValue As Byte
+                Dim hpmdValue As Byte
+                Dim maxSingleValue As Byte
                 Dim maxDualValue As Byte
 
                 validateMode()
-                bgrValue = m_address.registerRead(cbI2CAddress.Tag, &H46)  'Get Power Class Value for PSE
+                hpmdValue = m_address.registerRead(cbI2CAddress.Tag, &H46)  'Get Power Class Value for PSE
                 ' Register 0x46 packs the single-signature class index in bits 5:3 and the
                 ' dual-signature index in bits 7:6. For example, 0x5A gives 3 ("Class 6") and 1
                 ' ("(2x) Class 4").
-                maxSoftValue = (bgrValue And &H38) >> 3
-                maxDualValue = (bgrValue And &HC0) >> 6
-                cbPSEMaxPowerSS.SelectedIndex = maxSoftValue
+                maxSingleValue = (hpmdValue And &H38) >> 3
+                maxDualValue = (hpmdValue And &HC0) >> 6
+                cbPSEMaxPowerSS.SelectedIndex = maxSingleValue
                 cbPSEMaxPowerDS.SelectedIndex = maxDualValue
             Else
                 resetForm()
@@ -332,7 +332,7 @@ Public Class ConnectToPSE
         Dim maxPowerClassDS As Byte
         Dim initHpmd As Byte
         Dim rVal As Byte
-        Dim conductance As Byte
+        Dim tlimValue As Byte
         Dim ctr1 As Byte
 
         'Step 1: Validate the code is not frozen
@@ -376,15 +376,15 @@ Public Class ConnectToPSE
         'Step 5: Set Tlim to &H55 (class 5) if Class 5 is selected on at least one side.
         'Step 5: Set Tlim to &H88 (class 2.5) if class 5 was not selected for either side.
         If cbPSEMaxPowerSS.SelectedIndex >= 2 Or cbPSEMaxPowerDS.SelectedIndex >= 2 Then
-            conductance = &H55  'Set to &H55
+            tlimValue = &H55  'Set to &H55
         Else
-            conductance = &H88  'Set to &H88
+            tlimValue = &H88  'Set to &H88
         End If
         ' Both port-pair registers get the same value, so all four ports share one limit.
-        m_address.registerWrite(addr, &H1E, conductance)
-        LogEvent("  registerWrite(chip, tlim12, " & twoNibbleHex(conductance) + ")")
-        m_address.registerWrite(addr, &H1F, conductance)
-        LogEvent("  registerWrite(chip, tlim34, " & twoNibbleHex(conductance) + ")")
+        m_address.registerWrite(addr, &H1E, tlimValue)
+        LogEvent("  registerWrite(chip, tlim12, " & twoNibbleHex(tlimValue) + ")")
+        m_address.registerWrite(addr, &H1F, tlimValue)
+        LogEvent("  registerWrite(chip, tlim34, " & twoNibbleHex(tlimValue) + ")")
 
         'Step 6: Soft init powered devices to requested classes
         maxPowerClassSS = cbPSEMaxPowerSS.SelectedIndex
@@ -426,7 +426,7 @@ Public Class ConnectToPSE
     ''' <summary>
     ''' The only handler here that enables the download group.
     ''' </summary>
-    Private Sub Button2_Click_1(sender As Object, e As EventArgs) Handles bAdvancedOptions.Click
+    Private Sub bAdvancedOptions_Click(sender As Object, e As EventArgs) Handles bAdvancedOptions.Click
         gbDownload.Enabled = True
     End Sub
 
@@ -441,7 +441,7 @@ Public Class ConnectToPSE
         End If
     End Sub
 
-    Private Sub bQuickLaunch_Click_1(sender As Object, e As EventArgs) Handles bQuickLaunch.Click
+    Private Sub bQuickLaunch_Click(sender As Object, e As EventArgs) Handles bQuickLaunch.Click
         Dim fourPort As Boolean
         Me.Hide()
         If cbI2CAddress.Text.Contains("4-pair") Then

@@ -118,16 +118,16 @@ Module DownloadUtility
         Dim regRevision As Byte
         Dim regConfig As Byte
         Dim regStatus As Byte
-        Dim fabStatus As Byte
+        Dim progStat As Byte
 
         regRevision = registerRead(chipBaseAddress, &H1B)
         regConfig = registerRead(chipBaseAddress, &H43)
         regStatus = registerRead(chipBaseAddress, &HEA)
 
-        ' Keeps bits 7..5 of &HEA as a value 0..7. The value 7 fails validation at 121.
-        fabStatus = getBitField(regStatus, &HE0, 5)
+        ' Keeps bits 7..5 of &HEA as a value 0..7. The value 7 fails validation below.
+        progStat = getBitField(regStatus, &HE0, 5)
 
-        If regRevision <> &H64 Or regConfig <> &H3A Or fabStatus = &H7 Then
+        If regRevision <> &H64 Or regConfig <> &H3A Or progStat = &H7 Then
             Return False
         Else
             Return True
@@ -140,15 +140,15 @@ Module DownloadUtility
         Dim regRevision As Byte
         Dim regConfig As Byte
         Dim regStatus As Byte
-        Dim fabStatus As Byte
+        Dim progStat As Byte
 
         regRevision = registerRead(chipBaseAddress, &H1B)
         regConfig = registerRead(chipBaseAddress, &H43)
         regStatus = registerRead(chipBaseAddress, &HEA)
 
-        fabStatus = getBitField(regStatus, &HE0, 5)
+        progStat = getBitField(regStatus, &HE0, 5)
 
-        If regRevision <> &H64 Or regConfig <> &H3B Or fabStatus = &H7 Then
+        If regRevision <> &H64 Or regConfig <> &H3B Or progStat = &H7 Then
             Return False
         Else
             Return True
@@ -309,9 +309,9 @@ fileReadFail:
         ' Bit 4 (value 16) of &HEA must be set after programming. Otherwise bits 7..5 are logged
         ' and the chip is reset.
         If (progStatus And 16) = 0 Then
-            Dim fabStatus As Byte = getBitField(progStatus, &HE0, 5)
+            Dim progStat As Byte = getBitField(progStatus, &HE0, 5)
 
-            doLog(tbStatus, tbAppend, "ERROR: Download Failure, progstat: " & fabStatus)
+            doLog(tbStatus, tbAppend, "ERROR: Download Failure, progstat: " & progStat)
             resetOBDEREN9101(callingForm)
             Return False
         End If
@@ -336,7 +336,7 @@ fileReadFail:
             doLog(tbStatus, tbAppend, "Post-download reset failed")
         End If
 
-        ' True once bit 4 passed at 289, even if the reset at 299 failed; the caller then sees
+        ' True once bit 4 passed, even if the reset after it failed; the caller then sees
         ' that failure only in the log.
         Return True
     End Function
