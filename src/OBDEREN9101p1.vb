@@ -141,8 +141,7 @@ Public Class OBDEREN9101p1
         Const cRegisterOffset As Byte = 27
         ' Val stops at the first non-hex character, so "2Ch - ..." yields 2Ch = 44.
         Dim addr As Byte = CType(Val("&H" + cbI2CAddress.Text), Byte)
-        Const saddr As Byte = cRegisterOffset
-        Dim lvarRead As Byte = m_address.registerRead(addr, saddr)
+        Dim lvarRead As Byte = m_address.registerRead(addr, cRegisterOffset)
         ' Register 27 reads 100 on a responding device, the same test bScanDevices_Click uses. Any
         ' other value is treated as a lost link, and the rest of the poll is skipped.
         If (lvarRead <> 100) Then
@@ -310,14 +309,14 @@ Public Class OBDEREN9101p1
   'Detect status register text mapper
   Public Function statpDetTextMapper(ByVal name As String, ByVal value As Byte) As String
     Dim regindx As Char
-    Dim memorindx As Byte
+    Dim portIndex As Byte
     Dim lvarRF As regField
 
     ' The port digit is character index 6 of the field name, and the port's status register is 12
     ' + port - 1. Example: port 3 maps to register 14.
     regindx = name(6)
-    memorindx = CByte(Val(regindx) - 1)
-    lvarRF = aRegMap.lookupRegField(CByte(12 + memorindx), 0)
+    portIndex = CByte(Val(regindx) - 1)
+    lvarRF = aRegMap.lookupRegField(CByte(12 + portIndex), 0)
 
     Select Case value
       Case &B000
@@ -668,7 +667,7 @@ Public Class OBDEREN9101p1
       If (lTemperature.Tag = "Pretty") Then
         Dim tmp As Double
         ' Example: raw 90 gives 90 / 1.394 - 40 = 24.56, which rounds to 25 degrees C.
-        tmp = Math.Round((lvarRead / 1.394) - 40)
+        tmp = Math.Round((lvarRead / gcTempLSBPerK) - 40)
         lTemperature.Text = CStr(tmp) + " degrees C"
       Else
         lTemperature.Text = " Temperature (raw) = " + twoNibbleHex(lvarRead) + "h"
@@ -679,7 +678,7 @@ Public Class OBDEREN9101p1
       ' maskMSBit first. Example: a word of 4624 shows 4624 x 0.0100525 = 46.48 V.
       lvarRead += (maskMSBit(FTDImodule.FTDIBytePop) * 256)
       If (lVeeVoltage.Tag = "Pretty") Then
-        lVeeVoltage.Text = "Voltage = " + CType(Math.Round(0.0100525 * lvarRead, 2), String) + "V"
+        lVeeVoltage.Text = "Voltage = " + CType(Math.Round(gcVoltsPerLSB * lvarRead, 2), String) + "V"
       Else
         lVeeVoltage.Text = "Voltage (raw) = " + fourNibbleHex(lvarRead) + "h"
       End If
@@ -704,19 +703,19 @@ Public Class OBDEREN9101p1
       ' Scroll through the different ports
       '
       For i0 As Byte = 0 To 3
-        Dim lablevzeID As String
-        Dim lableicurID As String
-        Dim vzeLabel As Label
+        Dim labelVoltID As String
+        Dim labelIcurID As String
+        Dim voltLabel As Label
         Dim icurLabel As Label
 
         Dim portOnField As regField = aRegMap.lookupRegField(16, i0)  'port is on
         Dim rdisField As regField = aRegMap.lookupRegField(CByte(71 + (i0 * 5)), 7)
 
-        lablevzeID = "lVP" + CType((i0 + 1), String)
-        lableicurID = "lIP" + CType((i0 + 1), String)
+        labelVoltID = "lVP" + CType((i0 + 1), String)
+        labelIcurID = "lIP" + CType((i0 + 1), String)
         ' Labels are found by name, so renaming any lVPn or lIPn label makes this lookup fail.
-        vzeLabel = CType(gbPortVoltage.Controls.Find(lablevzeID, True)(0), Label)
-        icurLabel = CType(gbPortVoltage.Controls.Find(lableicurID, True)(0), Label)
+        voltLabel = CType(gbPortVoltage.Controls.Find(labelVoltID, True)(0), Label)
+        icurLabel = CType(gbPortVoltage.Controls.Find(labelIcurID, True)(0), Label)
 
         '
         ' PI.i_current register
@@ -733,7 +732,7 @@ Public Class OBDEREN9101p1
             End If
             ' Scale is 0.41 mA per count after any doubling. Example: raw 1000 with rdis clear
             ' shows 410.00 mA, and with rdis set shows 820.00 mA.
-            icurLabel.Text = "Port " + CType((i0 + 1), String) + " Current = " + (0.41 * lvarRead).ToString("#,###0.00") + "mA"
+            icurLabel.Text = "Port " + CType((i0 + 1), String) + " Current = " + (gcMilliAmpsPerLSB * lvarRead).ToString("#,###0.00") + "mA"
           Else
             icurLabel.Text = "Port " + CType((i0 + 1), String) + " must be on to show current"
           End If
@@ -748,27 +747,27 @@ Public Class OBDEREN9101p1
           lvarRead += (maskMSBit(FTDImodule.FTDIBytePop) * 256)
           ' FI shows volts while the port is on. The kohms reading applies only when the port is
           ' off.
-          If (vzeLabel.Tag = "Pretty" Or vzeLabel.Tag = "FI") Then
-            vzeLabel.Text = "Port " + CType((i0 + 1), String) + " Voltage = " + (0.0100525 * lvarRead).ToString("#,###0.00") + "V"
+          If (voltLabel.Tag = "Pretty" Or voltLabel.Tag = "FI") Then
+            voltLabel.Text = "Port " + CType((i0 + 1), String) + " Voltage = " + (gcVoltsPerLSB * lvarRead).ToString("#,###0.00") + "V"
           Else
-            vzeLabel.Text = "Port " + CType((i0 + 1), String) + " Voltage (raw) = " + fourNibbleHex(lvarRead) + "h"
+            voltLabel.Text = "Port " + CType((i0 + 1), String) + " Voltage (raw) = " + fourNibbleHex(lvarRead) + "h"
           End If
 
         Else
 
           lvarRead = FTDImodule.FTDIBytePop()
           lvarRead += (FTDImodule.FTDIBytePop * 256)
-          If (vzeLabel.Tag = "Class") Then
+          If (voltLabel.Tag = "Class") Then
             ' With the port off, the 16-bit word is used whole and negated modulo 65536 before
             ' scaling. Example: raw FC00h = 64512 gives 1024, and 1024 / 51.4 = 19.92 mA.
-            vzeLabel.Text = "Port " + CType((i0 + 1), String) + " Class Current = " + CType(Math.Round(((-1 * lvarRead And &HFFFF) / 51.4), 2), String) + "mA"
-          ElseIf (vzeLabel.Tag = "FI") Then
+            voltLabel.Text = "Port " + CType((i0 + 1), String) + " Class Current = " + CType(Math.Round(((-1 * lvarRead And &HFFFF) / 51.4), 2), String) + "mA"
+          ElseIf (voltLabel.Tag = "FI") Then
             ' Example: raw 5525 / 221 = 25.0 kohms.
-            vzeLabel.Text = "Port " + CType((i0 + 1), String) + " Force I = " + CType(Math.Round((lvarRead / 221), 1), String) + "kohms"
-          ElseIf (vzeLabel.Tag = "Raw") Then
-            vzeLabel.Text = "Port " + CType((i0 + 1), String) + " Voltage (raw) = " + fourNibbleHex(lvarRead) + "h"
+            voltLabel.Text = "Port " + CType((i0 + 1), String) + " Force I = " + CType(Math.Round((lvarRead / 221), 1), String) + "kohms"
+          ElseIf (voltLabel.Tag = "Raw") Then
+            voltLabel.Text = "Port " + CType((i0 + 1), String) + " Voltage (raw) = " + fourNibbleHex(lvarRead) + "h"
           Else
-            vzeLabel.Text = "Port " + CType((i0 + 1), String) + " must be on to show voltage"
+            voltLabel.Text = "Port " + CType((i0 + 1), String) + " must be on to show voltage"
           End If
         End If
       Next
@@ -778,17 +777,17 @@ Public Class OBDEREN9101p1
       FTDImodule.FTDIfreeSemaphore()
     Else
       For i0 As Byte = 0 To 3
-        Dim lablevzeID As String
-        Dim lableicurID As String
-        Dim vzeLabel As Label
+        Dim labelVoltID As String
+        Dim labelIcurID As String
+        Dim voltLabel As Label
         Dim icurLabel As Label
 
-        lablevzeID = "lVP" + CType((i0 + 1), String)
-        lableicurID = "lIP" + CType((i0 + 1), String)
-        vzeLabel = CType(gbPortVoltage.Controls.Find(lablevzeID, True)(0), Label)
-        icurLabel = CType(gbPortVoltage.Controls.Find(lableicurID, True)(0), Label)
+        labelVoltID = "lVP" + CType((i0 + 1), String)
+        labelIcurID = "lIP" + CType((i0 + 1), String)
+        voltLabel = CType(gbPortVoltage.Controls.Find(labelVoltID, True)(0), Label)
+        icurLabel = CType(gbPortVoltage.Controls.Find(labelIcurID, True)(0), Label)
         icurLabel.Text = "Reserved for OBDEREN4259"
-        vzeLabel.Text = "Reserved for OBDEREN4259"
+        voltLabel.Text = "Reserved for OBDEREN4259"
       Next
     End If
   End Sub
@@ -903,10 +902,10 @@ Public Class OBDEREN9101p1
         lvarRead = m_address.registerRead(addr, reg)
         If (lvarRead = 100) Then
           Const revreg As Byte = 69
-          Const przy As Byte = 170
-          m_address.registerWrite(addr, revreg, przy)
+          Const testPattern As Byte = 170
+          m_address.registerWrite(addr, revreg, testPattern)
           lvarRead = m_address.registerRead(addr, revreg)
-          If (lvarRead = przy) Then
+          If (lvarRead = testPattern) Then
             Const memreg As Byte = 67
             lvarRead = m_address.registerRead(addr, memreg)
             Select Case (lvarRead)

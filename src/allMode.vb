@@ -120,7 +120,7 @@ Public Class allMode
 
     Private Sub PollTimer_Tick(ByVal sender As System.Object, ByVal e As EventArgs) Handles PollTimer.Tick
 
-        Dim tempByture As Byte
+        Dim chipIdReg As Byte
 
         ' The poll is skipped while another user holds the FTDI semaphore.
         If isStarted And Not FTDImodule.FTDItestSemaphore Then
@@ -130,9 +130,9 @@ Public Class allMode
 
             If tbI2CAddress.Text <> "Not connected" Then
                 'Look for the UVLO alarm as a proxy for an I2C error.'
-                tempByture = m_address.registerRead(m_chipAddr, &H1B)
+                chipIdReg = m_address.registerRead(m_chipAddr, &H1B)
                 ' Any value other than 0x64 in register 0x1B is treated as a lost connection.
-                If tempByture <> &H64 Then
+                If chipIdReg <> &H64 Then
                     'we've got a problem'
                     LogMacroEvent("I2C Error")
                     rtbAppendLine(rtbLog, "      Disconnecting, click [Re-connect]...")
@@ -245,7 +245,7 @@ Public Class allMode
         Dim rawFaultEvent As Byte
         Dim rawStartupEvent As Byte
         Dim rawPowerEvent As Byte
-        Dim chipPressure As UInt32
+        Dim rawSupplyVoltage As UInt32
         Dim chipFirmware As Byte
 
         regData = getGlobalInfo()
@@ -257,14 +257,14 @@ Public Class allMode
         rawFaultEvent = regData.PopByte()
         rawStartupEvent = regData.PopByte()
         rawPowerEvent = regData.PopByte()
-        chipPressure = regData.PopByte()
+        rawSupplyVoltage = regData.PopByte()
         ' The MSB carries 6 significant bits, giving a 14-bit reading. For example, LSB 0x10 and
         ' MSB 0x13 give 19*256+16 = 4880, and 4880*0.0100525 shows as "49.06V".
-        chipPressure = chipPressure + (regData.PopByte() And &H3F) * 256
+        rawSupplyVoltage = rawSupplyVoltage + (regData.PopByte() And &H3F) * 256
         chipFirmware = regData.PopByte()
 
         lFirmwareRev.Text = "0x" + chipFirmware.ToString("X")
-        lSystemVoltage.Text = (0.0100525 * chipPressure).ToString("#0.00") + "V"
+        lSystemVoltage.Text = (gcVoltsPerLSB * rawSupplyVoltage).ToString("#0.00") + "V"
 
         'Get the actual pin modes from the raw data
         If rawPinModes And &H1 Then
@@ -305,7 +305,7 @@ Public Class allMode
                 Dim tmpByte As Byte
                 Dim pdet1ADetected As Boolean = False
                 Dim pdet1BDetected As Boolean = False
-                Dim okayToAuotclass As Boolean = True
+                Dim okayToAutoclass As Boolean = True
 
                 With s_portStatus(k)
 
@@ -313,7 +313,7 @@ Public Class allMode
                     'Start with OSTAT, indicates an event somewhere
                     If rawFaultEvent And (1 << k) Then
                         LogMacroEvent("Port " & CStr(k + 1) & " Overcurrent Event")
-                        If okayToAuotclass Then
+                        If okayToAutoclass Then
                             m_address.registerClearBit(m_chipAddr, 69 + k * 5, 1)
                         End If
                     End If
@@ -321,20 +321,20 @@ Public Class allMode
                     ' nibble holds a second event per port at bit 4+k.
                     If rawFaultEvent And (16 << k) Then
                         LogMacroEvent("Port " & CStr(k + 1) & " DC Disconnect Event")
-                        If okayToAuotclass Then
+                        If okayToAutoclass Then
                             m_address.registerClearBit(m_chipAddr, 69 + k * 5, 1)
                         End If
                     End If
 
                     If rawStartupEvent And (1 << k) Then
                         LogMacroEvent("Port " & CStr(k + 1) & " Startup Event")
-                        If okayToAuotclass Then
+                        If okayToAutoclass Then
                             m_address.registerClearBit(m_chipAddr, 69 + k * 5, 1)
                         End If
                     End If
                     If rawStartupEvent And (16 << k) Then
                         LogMacroEvent("Port " & CStr(k + 1) & " Current Limit Event")
-                        If okayToAuotclass Then
+                        If okayToAutoclass Then
                             m_address.registerClearBit(m_chipAddr, 69 + k * 5, 1)
                         End If
                     End If
@@ -804,7 +804,7 @@ Public Class allMode
 
             If utilities.testBit(pad, k) Then       'only show current if port is on
                 If lCurrent.Tag = "Pretty" Then
-                    lCurrent.Text = "Port " & CStr(k + 1) & " Current = " & (0.41 * pData).ToString("#,###0.00") + "mA"
+                    lCurrent.Text = "Port " & CStr(k + 1) & " Current = " & (gcMilliAmpsPerLSB * pData).ToString("#,###0.00") + "mA"
                 Else
                     lCurrent.Text = "Port " & CStr(k + 1) & " Current (raw) = " & fourNibbleHex(pData) & "h"
                 End If
@@ -823,7 +823,7 @@ Public Class allMode
                 ' Power also accepts the "FI" tag as the pretty form, while current accepts only
                 ' "Pretty".
                 If lPower.Tag = "Pretty" Or lPower.Tag = "FI" Then
-                    lPower.Text = "Port " & CStr(k + 1) & " Power = " & (0.0337635328 * pData).ToString("#,###0.00") + "W"
+                    lPower.Text = "Port " & CStr(k + 1) & " Power = " & (gcWattsPerLSB * pData).ToString("#,###0.00") + "W"
                 Else
                     lPower.Text = "Port " & CStr(k + 1) & " Power (raw) = " & fourNibbleHex(pData) & "h"
                 End If
