@@ -51,7 +51,7 @@ Public Class superClassConfig
         mydoublevalue = currentValue - 0.24
         If mydoublevalue < 0 Then mydoublevalue = 0
 
-        RemoveCurrentOffset = CUShort(mydoublevalue / 0.038148)
+        RemoveCurrentOffset = CUShort(mydoublevalue / superPdDacmAPerLSB)
     End Function
 
     Public Sub populateControls()
@@ -77,31 +77,31 @@ Public Class superClassConfig
         tbStatus.Text = "OK"
         ' Words pop in the order they were queued above, so the mark current at 54/55 comes last.
         ' Keep each pop in step with its reads.
-        myDblValue = myI2cGroup.PopWord(True) * 0.038148 + 0.24
+        myDblValue = myI2cGroup.PopWord(True) * superPdDacmAPerLSB + 0.24
         If myDblValue >= 0 And myDblValue <= udClass1Current.Maximum Then
             udClass1Current.Value = myDblValue
         Else
             tbStatus.Text = "Read Error"
         End If
-        myDblValue = myI2cGroup.PopWord(True) * 0.038148 + 0.24
+        myDblValue = myI2cGroup.PopWord(True) * superPdDacmAPerLSB + 0.24
         If myDblValue >= 0 And myDblValue <= udClass2Current.Maximum Then
             udClass2Current.Value = myDblValue
         Else
             tbStatus.Text = "Read Error"
         End If
-        myDblValue = myI2cGroup.PopWord(True) * 0.038148 + 0.24
+        myDblValue = myI2cGroup.PopWord(True) * superPdDacmAPerLSB + 0.24
         If myDblValue >= 0 And myDblValue <= udClass3Current.Maximum Then
             udClass3Current.Value = myDblValue
         Else
             tbStatus.Text = "Read Error"
         End If
-        myDblValue = myI2cGroup.PopWord(True) * 0.038148 + 0.24
+        myDblValue = myI2cGroup.PopWord(True) * superPdDacmAPerLSB + 0.24
         If myDblValue >= 0 And myDblValue <= udClass4Current.Maximum Then
             udClass4Current.Value = myDblValue
         Else
             tbStatus.Text = "Read Error"
         End If
-        myDblValue = myI2cGroup.PopWord(True) * 0.038148 + 0.24
+        myDblValue = myI2cGroup.PopWord(True) * superPdDacmAPerLSB + 0.24
         If myDblValue >= 0 And myDblValue <= udClass5Current.Maximum Then
             udClass5Current.Value = myDblValue
         Else
@@ -109,7 +109,7 @@ Public Class superClassConfig
         End If
 
 
-        myDblValue = myI2cGroup.PopWord(True) * 0.038148 + 0.24
+        myDblValue = myI2cGroup.PopWord(True) * superPdDacmAPerLSB + 0.24
         If myDblValue >= 0 And myDblValue <= udMarkCurrent.Maximum Then
             udMarkCurrent.Value = myDblValue
         Else

@@ -13,14 +13,14 @@ Public Class superCurrentConfig
     Private Sub bApply_Click(sender As Object, e As EventArgs) Handles bApply.Click
         Dim I2C As New i2cGroup
         Dim a, b As Byte
-        Dim x, y As UShort
+        Dim x As UShort
         Dim z As Double
 
         'Get the address of the PD to modify
         a = 64 + tbPD.Text
 
         'STEP 1: load the currents
-        z = (Convert.ToDouble(udCurrent1.Value) - 0.24) / 0.038148
+        z = (Convert.ToDouble(udCurrent1.Value) - 0.24) / superPdDacmAPerLSB
         ' Below 0.24 mA the code would go negative and the UShort conversion would overflow, so it
         ' is held at 0.
         If (z < 0) Then z = 0
@@ -29,23 +29,20 @@ Public Class superCurrentConfig
         ' 65528, which still fits in 16 bits.
         x = z
         I2C.addRegisterWriteWord(a, &H43, &H42, x)
-        z = x
         x = Convert.ToUInt16(udTime1.Value) : I2C.addRegisterWriteWord(a, &H53, &H52, x) : udTime1.Value = x
 
-        z = (Convert.ToDouble(udCurrent2.Value) - 0.24) / 0.038148
+        z = (Convert.ToDouble(udCurrent2.Value) - 0.24) / superPdDacmAPerLSB
         If (z < 0) Then z = 0
 
         x = z
         I2C.addRegisterWriteWord(a, &H45, &H44, x)
-        z = x
         x = Convert.ToUInt16(udTime2.Value) : I2C.addRegisterWriteWord(a, &H55, &H54, x) : udTime2.Value = x
 
-        z = (Convert.ToDouble(udCurrent3.Value) - 0.24) / 0.038148
+        z = (Convert.ToDouble(udCurrent3.Value) - 0.24) / superPdDacmAPerLSB
         If (z < 0) Then z = 0
 
         x = z
         I2C.addRegisterWriteWord(a, &H47, &H46, x)
-        z = x
         x = Convert.ToUInt16(udTime3.Value) : I2C.addRegisterWriteWord(a, &H57, &H56, x) : udTime3.Value = x
 
         'Now handle evil PD designation
@@ -60,10 +57,10 @@ Public Class superCurrentConfig
 
 
         'STEP 2: program the inrush current
-        z = Convert.ToDouble(udInrushCurrent.Value) / 0.038148
+        z = Convert.ToDouble(udInrushCurrent.Value) / superPdDacmAPerLSB
         ' No offset is used for inrush. At 2500 mA: 2500 / 0.038148 ≈ 65534, just inside UShort.
         x = z
-        I2C.addRegisterWriteWord(a, &H41, &H40, x) : z = x
+        I2C.addRegisterWriteWord(a, &H41, &H40, x)
         x = Convert.ToUInt16(udInrushTime.Value) : I2C.addRegisterWriteWord(a, &H51, &H50, x) : udInrushTime.Value = x
 
         'enable the waveshape options
@@ -127,7 +124,7 @@ Public Class superCurrentConfig
         tbStatus.Text = "OK"
 
         'current #1
-        z = (I2C.PopWord(True) * 0.038148) + 0.24
+        z = (I2C.PopWord(True) * superPdDacmAPerLSB) + 0.24
         ' When a value is out of range, the control keeps its old value and the status shows the
         ' error.
         If z >= 0 And z <= Convert.ToDouble(udCurrent1.Maximum) Then udCurrent1.Value = z Else tbStatus.Text = "Read Error"
@@ -137,7 +134,7 @@ Public Class superCurrentConfig
         If q >= 0 And q <= udTime1.Maximum Then udTime1.Value = q Else tbStatus.Text = "Read Error"
 
         'current #2
-        z = (I2C.PopWord(True) * 0.038148) + 0.24
+        z = (I2C.PopWord(True) * superPdDacmAPerLSB) + 0.24
         If z >= 0 And z <= Convert.ToDouble(udCurrent2.Maximum) Then udCurrent2.Value = z Else tbStatus.Text = "Read Error"
 
         'time #2
@@ -145,7 +142,7 @@ Public Class superCurrentConfig
         If q >= 0 And q <= udTime2.Maximum Then udTime2.Value = q Else tbStatus.Text = "Read Error"
 
         'current #3
-        z = (I2C.PopWord(True) * 0.038148) + 0.24
+        z = (I2C.PopWord(True) * superPdDacmAPerLSB) + 0.24
         If z >= 0 And z <= Convert.ToDouble(udCurrent3.Maximum) Then udCurrent3.Value = z Else tbStatus.Text = "Read Error"
 
         'time #3
@@ -153,7 +150,7 @@ Public Class superCurrentConfig
         If q >= 0 And q <= udTime3.Maximum Then udTime3.Value = q Else tbStatus.Text = "Read Error"
 
         'inrush current
-        z = (I2C.PopWord(True) * 0.038148)
+        z = (I2C.PopWord(True) * superPdDacmAPerLSB)
         If z >= 0 And z <= Convert.ToDouble(udInrushCurrent.Maximum) Then udInrushCurrent.Value = z Else tbStatus.Text = "Read Error"
 
         'inrush time

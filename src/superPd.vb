@@ -119,43 +119,43 @@ Partial Public Class superPd
     End Sub
     Private Sub populatePortDataGridView()
         ' this routine will update all of the visible controls for the port simulators
-        Dim vis As m_address.i2cGroup
-        vis = New m_address.i2cGroup
+        Dim readGroup As m_address.i2cGroup
+        readGroup = New m_address.i2cGroup
         Dim portNo As Integer
         Dim classVal As Integer
-        Dim byteCount As Integer
+        Dim fieldValue As Integer
         For portNo = 0 To (numPds - 1)
             ' Port p is at address 64 + p, &H40 to &H4B for the twelve rows.
-            Call vis.addRegisterRead(Convert.ToByte(portNo + 64), 0)
+            Call readGroup.addRegisterRead(Convert.ToByte(portNo + 64), 0)
         Next portNo
-        Call vis.Execute()
+        Call readGroup.Execute()
         For i As Integer = 0 To (numPds - 1)
             ' A port row is shown only when its register 0 reads exactly 1. The second read group
             ' and the pop loop both rely on this visibility staying unchanged until all pops are
             ' done.
-            If (vis.PopByte = 1) Then
+            If (readGroup.PopByte = 1) Then
                 dgvPd.Rows(i).Visible = True
             Else
                 dgvPd.Rows(i).Visible = False
             End If
         Next i
-        vis = New m_address.i2cGroup
+        readGroup = New m_address.i2cGroup
         ' indicate if it should be active
         For portNo = 0 To (numPds - 1)
             If dgvPd.Rows(portNo).Visible Then
                 Dim regAddress As Byte
                 regAddress = Convert.ToByte(portNo + 64)
-                Call vis.addRegisterRead(regAddress, 16) ' PD state
-                Call vis.addRegisterRead(regAddress, 32) ' PHYSICAL_PD PD_EN
-                Call vis.addRegisterRead(regAddress, 33) ' PHYSICAL_PD DETECT
-                Call vis.addRegisterRead(regAddress, 34) ' PHYSICAL_PD CLS
-                Call vis.addRegisterRead(regAddress, 35) ' PHYSICAL_PD overrides
-                Call vis.addRegisterRead(regAddress, 37) ' PHYSICAL_PD OVR_TYP_DUAL
-                Call vis.addRegisterRead(regAddress, 18) ' class pulse count
-                Call vis.addRegisterRead(regAddress, 19) ' class granted
+                Call readGroup.addRegisterRead(regAddress, 16) ' PD state
+                Call readGroup.addRegisterRead(regAddress, 32) ' PHYSICAL_PD PD_EN
+                Call readGroup.addRegisterRead(regAddress, 33) ' PHYSICAL_PD DETECT
+                Call readGroup.addRegisterRead(regAddress, 34) ' PHYSICAL_PD CLS
+                Call readGroup.addRegisterRead(regAddress, 35) ' PHYSICAL_PD overrides
+                Call readGroup.addRegisterRead(regAddress, 37) ' PHYSICAL_PD OVR_TYP_DUAL
+                Call readGroup.addRegisterRead(regAddress, 18) ' class pulse count
+                Call readGroup.addRegisterRead(regAddress, 19) ' class granted
             End If
         Next portNo
-        Call vis.Execute()
+        Call readGroup.Execute()
         With Me.dgvPd ' with the DataGridView
             Dim cmbCls As DataGridViewComboBoxColumn
             cmbCls = CType(.Columns("Cls"), DataGridViewComboBoxColumn)
@@ -170,19 +170,19 @@ Partial Public Class superPd
                     Dim pdDetect As Byte
                     Dim pdClsEv As Byte
                     Dim pdCnt As Byte
-                    Dim staticAddr As Byte
-                    Dim autoMode As Byte
-                    Dim srep_ledlt As Byte
+                    Dim clsGrantedReg As Byte
+                    Dim overrideReg As Byte
+                    Dim pdTypeReg As Byte
                     ' The pops must follow the exact order of the reads queued above (16, 32, 33,
                     ' 34, 35, 37, 18, 19) and skip the same hidden rows. Adding or reordering a
                     ' read without matching pops shifts every later value into the wrong column.
-                    pdState = vis.PopByte() ' pd State Register
+                    pdState = readGroup.PopByte() ' pd State Register
                     Dim pdError As pdStates
                     ' Values above 15 have no pdStates member, and Enum.ToString then shows the
                     ' plain number.
                     pdError = CType(pdState, pdStates)
                     .Rows(portNo).Cells("State").Value = pdError.ToString
-                    pdEnable = vis.PopByte() ' enable bits register
+                    pdEnable = readGroup.PopByte() ' enable bits register
                     Call utilities.setDGVChkBox(dgvPd, "pdEn", portNo, utilities.maskToCheckBox(pdEnable, 1))
                     Call utilities.setDGVChkBox(dgvPd, "clsEn", portNo, utilities.maskToCheckBox(pdEnable, 16)) ' enable bits register
                     Call utilities.setDGVChkBox(dgvPd, "EnPlus", portNo, utilities.maskToCheckBox(pdEnable, 32)) ' enable bits register
@@ -190,19 +190,19 @@ Partial Public Class superPd
                     Call utilities.setDGVChkBox(dgvPd, "cls4En", portNo, utilities.maskToCheckBox(pdEnable, 8)) ' enable bits register
                     Call utilities.setDGVChkBox(dgvPd, "cls5En", portNo, utilities.maskToCheckBox(pdEnable, 4)) ' enable bits register
                     Call utilities.setDGVChkBox(dgvPd, "AutoClsEn", portNo, utilities.maskToCheckBox(pdEnable, 2)) ' AutoCls register
-                    pdDetect = vis.PopByte() ' detection status register
-                    pdClsEv = vis.PopByte()  ' classEvent register
-                    autoMode = vis.PopByte() ' override register
-                    srep_ledlt = vis.PopByte() ' pd type and dual signature register
-                    pdCnt = vis.PopByte()    ' PulseCount register
-                    staticAddr = vis.PopByte() ' ClassGranted register
+                    pdDetect = readGroup.PopByte() ' detection status register
+                    pdClsEv = readGroup.PopByte()  ' classEvent register
+                    overrideReg = readGroup.PopByte() ' override register
+                    pdTypeReg = readGroup.PopByte() ' pd type and dual signature register
+                    pdCnt = readGroup.PopByte()    ' PulseCount register
+                    clsGrantedReg = readGroup.PopByte() ' ClassGranted register
                     ' setting the overide bits
-                    Call utilities.setDGVChkBox(dgvPd, "markOver", portNo, utilities.maskToCheckBox(autoMode, 4)) ' markOver
-                    Call utilities.setDGVChkBox(dgvPd, "clsOver", portNo, utilities.maskToCheckBox(autoMode, 1)) ' clsOver
-                    Call utilities.setDGVChkBox(dgvPd, "inOver", portNo, utilities.maskToCheckBox(autoMode, 2)) ' inOver
-                    Call utilities.setDGVChkBox(dgvPd, "currOver", portNo, utilities.maskToCheckBox(autoMode, 8)) ' currOver
+                    Call utilities.setDGVChkBox(dgvPd, "markOver", portNo, utilities.maskToCheckBox(overrideReg, 4)) ' markOver
+                    Call utilities.setDGVChkBox(dgvPd, "clsOver", portNo, utilities.maskToCheckBox(overrideReg, 1)) ' clsOver
+                    Call utilities.setDGVChkBox(dgvPd, "inOver", portNo, utilities.maskToCheckBox(overrideReg, 2)) ' inOver
+                    Call utilities.setDGVChkBox(dgvPd, "currOver", portNo, utilities.maskToCheckBox(overrideReg, 8)) ' currOver
                     ' setting the dual signature checkbox
-                    Call utilities.setDGVChkBox(dgvPd, "DualSig", portNo, utilities.maskToCheckBox(srep_ledlt, 16)) ' DualSig
+                    Call utilities.setDGVChkBox(dgvPd, "DualSig", portNo, utilities.maskToCheckBox(pdTypeReg, 16)) ' DualSig
                     ' determining the class assignment
                     Dim clsNo As Integer
                     clsNo = 0
@@ -216,11 +216,11 @@ Partial Public Class superPd
                     clsNo = clsNo + utilities.getBitField(pdClsEv, 30, 1) * 2
                     utilities.setDGVComboBox(dgvPd, "Cls", portNo, cmbCls.Items(clsNo))
                     utilities.setDGVComboBox(dgvPd, "Detect", portNo, cmbDetect.Items(CInt(utilities.getBitField(pdDetect, 15, 0))))
-                    utilities.setDGVComboBox(dgvPd, "pdtype", portNo, cmbPdType.Items(CInt(utilities.getBitField(srep_ledlt, 15, 0))))
-                    byteCount = utilities.getBitField(pdCnt, 240, 4)
-                    .Rows(portNo).Cells("clsPulseCnt").Value = byteCount.ToString
-                    byteCount = utilities.getBitField(staticAddr, 15, 0)
-                    .Rows(portNo).Cells("ClsGranted").Value = byteCount.ToString
+                    utilities.setDGVComboBox(dgvPd, "pdtype", portNo, cmbPdType.Items(CInt(utilities.getBitField(pdTypeReg, 15, 0))))
+                    fieldValue = utilities.getBitField(pdCnt, 240, 4)
+                    .Rows(portNo).Cells("clsPulseCnt").Value = fieldValue.ToString
+                    fieldValue = utilities.getBitField(clsGrantedReg, 15, 0)
+                    .Rows(portNo).Cells("ClsGranted").Value = fieldValue.ToString
                 End If
             Next portNo
         End With ' end of with gridview command
