@@ -430,7 +430,7 @@ Module regModule
                   .BorderStyle = BorderStyle.FixedSingle
                   .TextAlign = ContentAlignment.MiddleCenter
                   .Location = New Point(f_regMap.locX, f_regMap.locY)
-                  f_regMap.incrementLocXSpecial(gcRegModule)
+                  f_regMap.incrementLocXSpecial(gcRegAddrWidth - 1)
                   .Scale(f_regMap.scaleF)
                End With
                gbRegMap.Controls.Add(f_addrLabel)
@@ -945,7 +945,7 @@ Module regModule
 
          f_ValueLabel.Text = "??"
          f_ValueLabel.TextAlign = ContentAlignment.MiddleCenter
-         f_ValueLabel.Size = New Size(gcRegAddrWidth, gcRegPgmrw)
+         f_ValueLabel.Size = New Size(gcRegAddrWidth, 15)
          f_ValueLabel.Location = New Point(f_regRegister.f_regMap.locX + 1, f_regRegister.f_regMap.locY + 1)
          f_ValueLabel.Scale(f_regRegister.f_regMap.scaleF)
          f_ValueLabel.BackColor = gcColorRwCntlClr
@@ -1056,7 +1056,7 @@ Module regModule
 
          f_ValueLabel.Text = "??"
          f_ValueLabel.TextAlign = ContentAlignment.MiddleCenter
-         f_ValueLabel.Size = New Size(gcRegAddrWidth, gcRegPgmrw)
+         f_ValueLabel.Size = New Size(gcRegAddrWidth, 15)
          f_ValueLabel.Location = New Point(f_regRegister.f_regMap.locX + 1, f_regRegister.f_regMap.locY + 1)
          f_ValueLabel.Scale(f_regRegister.f_regMap.scaleF)
          f_ValueLabel.BackColor = gcColorRwCntlClr
