@@ -99,10 +99,10 @@ Module DownloadUtility
     Private Function resetOBDEREN9101(ByRef callingForm As Form)
         ' VColan Microcontroller Reset
 
-        registerWrite(&H30, &HEA, &H0)
+        registerWrite(chipBcastAddress, &HEA, &H0)
 
         ' Software reset all four CA-9000 chips.
-        registerWrite(&H30, &H1A, &H10)
+        registerWrite(chipBcastAddress, &H1A, &H10)
 
         ' Mask &HFF compares the whole byte, so &H1B must read exactly &H64.
         If Not doTimeout(1000, &H1B, &H64, &HFF) Then

@@ -15,7 +15,7 @@ Public Class superClassConfig
         Dim myDacValue As UInt16
         ' The port address is 64 plus the number in tbPD. Text that is not numeric, or a sum
         ' outside 0 to 255, throws during the conversion.
-        Dim myPortAddress As Byte = 64 + Me.tbPD.Text
+        Dim myPortAddress As Byte = chipSuperPDBase + Me.tbPD.Text
 
         myDacValue = RemoveCurrentOffset(udClass1Current.Value)
         myI2cGroup.addRegisterWriteWord(myPortAddress, 49, 48, myDacValue)
@@ -56,7 +56,7 @@ Public Class superClassConfig
 
     Public Sub populateControls()
         Dim myI2cGroup As New m_address.i2cGroup()
-        Dim myAddress As Byte = 64 + Me.tbPD.Text
+        Dim myAddress As Byte = chipSuperPDBase + Me.tbPD.Text
         Dim myDblValue As Double
 
         myI2cGroup.addRegisterRead(myAddress, 48)

@@ -17,7 +17,7 @@ Public Class superCurrentConfig
         Dim z As Double
 
         'Get the address of the PD to modify
-        a = 64 + tbPD.Text
+        a = chipSuperPDBase + tbPD.Text
 
         'STEP 1: load the currents
         z = (Convert.ToDouble(udCurrent1.Value) - 0.24) / superPdDacmAPerLSB
@@ -96,7 +96,7 @@ Public Class superCurrentConfig
         Dim pd As Byte
 
         ' The text is converted implicitly, so PD 3 gives address 67.
-        pd = 64 + tbPD.Text
+        pd = chipSuperPDBase + tbPD.Text
 
         'read current values for that PD
         I2C.addRegisterRead(pd, &H42)
@@ -173,7 +173,7 @@ Public Class superCurrentConfig
 
     Private Sub bPulseNow_Click(sender As Object, e As EventArgs) Handles bPulseNow.Click
         Dim pd As Byte
-        pd = 64 + tbPD.Text
+        pd = chipSuperPDBase + tbPD.Text
 
         bApply_Click(sender, e)
         ' Bit 4 goes only into this direct write. localOverEn is unchanged, so the next Apply

@@ -126,7 +126,7 @@ Partial Public Class superPd
         Dim fieldValue As Integer
         For portNo = 0 To (numPds - 1)
             ' Port p is at address 64 + p, &H40 to &H4B for the twelve rows.
-            Call readGroup.addRegisterRead(Convert.ToByte(portNo + 64), 0)
+            Call readGroup.addRegisterRead(Convert.ToByte(portNo + chipSuperPDBase), 0)
         Next portNo
         Call readGroup.Execute()
         For i As Integer = 0 To (numPds - 1)
@@ -144,7 +144,7 @@ Partial Public Class superPd
         For portNo = 0 To (numPds - 1)
             If dgvPd.Rows(portNo).Visible Then
                 Dim regAddress As Byte
-                regAddress = Convert.ToByte(portNo + 64)
+                regAddress = Convert.ToByte(portNo + chipSuperPDBase)
                 Call readGroup.addRegisterRead(regAddress, 16) ' PD state
                 Call readGroup.addRegisterRead(regAddress, 32) ' PHYSICAL_PD PD_EN
                 Call readGroup.addRegisterRead(regAddress, 33) ' PHYSICAL_PD DETECT
@@ -276,7 +276,7 @@ Partial Public Class superPd
         '
         ' Enable/Disable register
         '
-        baseAddress = Convert.ToByte(row + 64) ' 64 = &H40 is the base address of the port addresses
+        baseAddress = Convert.ToByte(row + chipSuperPDBase)
         wrByte1 = 0
         If dgv.Rows(row).Cells("pdEn").Value = CBool(True) Then
             wrByte1 = (wrByte1 Or 1)
@@ -425,23 +425,23 @@ Partial Public Class superPd
         Dim databyte As Byte
         '
         ' Configure port parameters
-        destAddr = 63
+        destAddr = chipSuperPDBcast
         baseAddr = 32 ' PHYSICAL_PD PD_EN
         databyte = 128 ' PD_AUTOEN, no Enable or Cls bits
         ' 63 is &H3F, the broadcast address pdTarget_Decode returns for "All". 128 is the same
         ' value resetPort writes to register 32, clearing the ports before they are reconfigured.
         Call m_address.registerWrite(destAddr, baseAddr, databyte)
-        destAddr = 63 ' LT4321_DEV_ID
+        destAddr = chipSuperPDBcast ' LT4321_DEV_ID
         baseAddr = 33 ' PHYSICAL_PD PD_DETECT
         databyte = 3 ' RGoodNom
         Call m_address.registerWrite(destAddr, baseAddr, databyte)
-        destAddr = 63 ' LT4321_DEV_ID
+        destAddr = chipSuperPDBcast ' LT4321_DEV_ID
         baseAddr = 34 ' PHYSICAL_PD CLASS
         ' 6 is 3 * 2, class 3 with the Lo edge. The detect code 3 above is written without bit 16.
         databyte = 6 ' class 3
         Call m_address.registerWrite(destAddr, baseAddr, databyte)
         ' Start sfm32_wrapper stimulator
-        destAddr = 63
+        destAddr = chipSuperPDBcast
         baseAddr = 32 ' PHYSICAL_PD PD_EN
         ' 17 = 1 + 16.
         databyte = 17  ' PD_EN plus PHY_CLS_EN
@@ -455,21 +455,21 @@ Partial Public Class superPd
         Dim databyte As Byte
         '
         ' Configure port parameters
-        destAddr = 63
+        destAddr = chipSuperPDBcast
         baseAddr = 32 ' PHYSICAL_PD PD_EN
         databyte = 128 ' PD_AUTOEN, no Enable or Cls bits
         Call m_address.registerWrite(destAddr, baseAddr, databyte)
-        destAddr = 63 ' LT4321_DEV_ID
+        destAddr = chipSuperPDBcast ' LT4321_DEV_ID
         baseAddr = 33 ' PHYSICAL_PD PD_DETECT
         databyte = 3 ' RGoodNom
         Call m_address.registerWrite(destAddr, baseAddr, databyte)
-        destAddr = 63 ' LT4321_DEV_ID
+        destAddr = chipSuperPDBcast ' LT4321_DEV_ID
         baseAddr = 34 ' PHYSICAL_PD CLASS
         ' 8 is 4 * 2, class 4 with the Lo edge.
         databyte = 8 ' class 4
         Call m_address.registerWrite(destAddr, baseAddr, databyte)
         ' Start sfm32_wrapper stimulator
-        destAddr = 63
+        destAddr = chipSuperPDBcast
         baseAddr = 32 ' PHYSICAL_PD PD_EN
         ' 49 = 1 + 16 + 32. On read-back bit 32 shows in the EnPlus column.
         databyte = 49  ' PD_EN plus PHY_CLS_EN and cls4en
@@ -483,7 +483,7 @@ Partial Public Class superPd
         Dim databyte As Byte
         '
         ' Configure port parameters
-        destAddr = 63
+        destAddr = chipSuperPDBcast
         baseAddr = 32 ' PHYSICAL_PD PD_EN
         databyte = 128 ' PD_AUTOEN, no Enable or Cls bits
         Call m_address.registerWrite(destAddr, baseAddr, databyte)
@@ -723,11 +723,11 @@ Partial Public Class superPd
         '
         ' set the destAddr and the portAddr.  Use destAddr to do global updates.
         ' Set up the destination base address
-        destAddr = Convert.ToByte(80 + (2 * (utilities.byteParse(portNo) - 1)))
+        destAddr = Convert.ToByte(chipSuperPDPairBase + (2 * (utilities.byteParse(portNo) - 1)))
         ' Each numbered port owns two adjacent simulator halves. For port "3": destAddr = 80 + 4 =
         ' 84 (&H54), baseAddr = 64 + 4 = 68 (&H44, half "3a") and clsAddr = 69 (&H45, half "3b"),
         ' matching pdTarget_Decode. Convert.ToByte throws if a result leaves 0 to 255.
-        baseAddr = Convert.ToByte(64 + (2 * (utilities.byteParse(portNo) - 1))) ' PHYSICAL_PD PD_EN
+        baseAddr = Convert.ToByte(chipSuperPDBase + (2 * (utilities.byteParse(portNo) - 1))) ' PHYSICAL_PD PD_EN
         clsAddr = Convert.ToByte(baseAddr + 1)
         If (rDetectB = "None") Then
             sigType = "SingleSig"
@@ -988,7 +988,7 @@ Partial Public Class superPd
             Case "4b"
                 Return &H47
             Case "All" ' special return value for all ports.  broadcast to the CSA address
-                Return &H3F
+                Return chipSuperPDBcast
             Case Else
                 Return &H0
         End Select
