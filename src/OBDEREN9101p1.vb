@@ -1047,7 +1047,7 @@ Public Class OBDEREN9101p1
         Else
           ' Re-running each port's hpen hook reapplies its register enables for the newly selected
           ' chip.
-          Dim aRegField As regField = aRegMap.lookupRegField(CByte(68), i)
+          Dim aRegField As regField = aRegMap.lookupRegField(68, i)
           aRegField.f_setValueHook.Invoke(aRegField.f_Name, aRegField.f_Value)
           aRegMap.lookupRegField(CByte(71 + i * 5), 7).setEnable(True)
         End If

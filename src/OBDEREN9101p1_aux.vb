@@ -49,38 +49,38 @@ Public Class OBDEREN9101p1_aux
     ''' </summary>
     Public Sub buildMsdPriorityRegisters()
         Dim aRegField As regModule.regField
-        Dim o As regModule.regFieldComboBox
+        Dim aComboBox As regModule.regFieldComboBox
         '
         'msd priority registers
         '
         aRegField = Me.aRegMap.lookupRegField(&H5C, &H0)
         aRegField.f_TextMapperHook = AddressOf Me.msdPriorityTextMapper
         ' f_Control must be a regFieldComboBox here.
-        o = aRegField.f_Control
-        o.Items.Clear()
-        o.Items.AddRange(msdList1)
-        o = Nothing
+        aComboBox = aRegField.f_Control
+        aComboBox.Items.Clear()
+        aComboBox.Items.AddRange(msdList1)
+        aComboBox = Nothing
         '
         aRegField = Me.aRegMap.lookupRegField(&H5C, &H4)
         aRegField.f_TextMapperHook = AddressOf Me.msdPriorityTextMapper
-        o = aRegField.f_Control
-        o.Items.Clear()
-        o.Items.AddRange(msdList2)
-        o = Nothing
+        aComboBox = aRegField.f_Control
+        aComboBox.Items.Clear()
+        aComboBox.Items.AddRange(msdList2)
+        aComboBox = Nothing
         '
         aRegField = Me.aRegMap.lookupRegField(&H5D, &H0)
         aRegField.f_TextMapperHook = AddressOf Me.msdPriorityTextMapper
-        o = aRegField.f_Control
-        o.Items.Clear()
-        o.Items.AddRange(msdList3)
-        o = Nothing
+        aComboBox = aRegField.f_Control
+        aComboBox.Items.Clear()
+        aComboBox.Items.AddRange(msdList3)
+        aComboBox = Nothing
         '
         aRegField = Me.aRegMap.lookupRegField(&H5D, &H4)
         aRegField.f_TextMapperHook = AddressOf Me.msdPriorityTextMapper
-        o = aRegField.f_Control
-        o.Items.Clear()
-        o.Items.AddRange(msdList4)
-        o = Nothing
+        aComboBox = aRegField.f_Control
+        aComboBox.Items.Clear()
+        aComboBox.Items.AddRange(msdList4)
+        aComboBox = Nothing
     End Sub
 
     ''' <summary>
@@ -94,12 +94,12 @@ Public Class OBDEREN9101p1_aux
 
     Private Sub Button1_Click(sender As Object, e As EventArgs)
         Dim aRegField As regModule.regField
-        Dim o As regModule.regFieldPoliceScrollBar
+        Dim aScrollBar As regModule.regFieldPoliceScrollBar
         aRegField = aRegMap.lookupRegField(&H60, 0)
-        o = aRegField.f_Control
-        o.f_FullLabel.Size = New System.Drawing.Size(417, 17)
-        o.f_FullLabel.Location = New Point(121, 175)
-        o = Nothing
+        aScrollBar = aRegField.f_Control
+        aScrollBar.f_FullLabel.Size = New System.Drawing.Size(417, 17)
+        aScrollBar.f_FullLabel.Location = New Point(121, 175)
+        aScrollBar = Nothing
     End Sub
 
     Private Sub PollTimer_Tick(sender As Object, e As EventArgs) Handles PollTimer.Tick

@@ -312,7 +312,7 @@ Public Class PortControls
                     ' autoclass.
                     reg = registerRead(s_chipNo, CByte(&H49 + (&H5 * s_portNo)))
                     LogWrite(rtbCmdLog, 2, "Read  Chip 0x" & twoNibbleHex(s_chipNo) & " RegAddr: hpstatN Data: " & twoNibbleHex(reg))
-                    If ((reg And CByte(1)) <> 0) Then
+                    If ((reg And 1) <> 0) Then
                         rtbAppendLine(rtbCmdLog, "Physical Layer Autoclass was requested by PD...")
                         processAutoclass(True)
                     Else
@@ -597,7 +597,7 @@ Public Class PortControls
         ' Set hpstat lock whenever form is active
         lockRegAddr = CType(&H45 + (&H5 * s_portNo), Byte)
         lockReg = registerRead(s_chipNo, lockRegAddr)
-        lockReg = lockReg Or CType(1, Byte)
+        lockReg = lockReg Or 1
         registerWrite(s_chipNo, lockRegAddr, lockReg)
         rtbAppendLine(rtbCmdLog, "Set status lock for duration of form operation:")
         LogWrite(rtbCmdLog, 2, "Wrote Chip 0x" & twoNibbleHex(s_chipNo) & " RegAddr: hpfeatN Data: " & twoNibbleHex(lockReg))

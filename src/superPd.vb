@@ -278,15 +278,15 @@ Partial Public Class superPd
         '
         baseAddress = Convert.ToByte(row + chipSuperPDBase)
         wrByte1 = 0
-        If dgv.Rows(row).Cells("pdEn").Value = CBool(True) Then
+        If dgv.Rows(row).Cells("pdEn").Value = True Then
             wrByte1 = (wrByte1 Or 1)
         End If
-        If dgv.Rows(row).Cells("clsEn").Value = CBool(True) Then
+        If dgv.Rows(row).Cells("clsEn").Value = True Then
             ' Checking clsEn sets 4, 8, 16, 32 and 64 together. The hidden EnPlus, EnPlusPlus,
             ' cls4En and cls5En boxes read back from those bits are never written individually.
             wrByte1 = (wrByte1 Or 16 Or 32 Or 64 Or 8 Or 4)
         End If
-        If dgv.Rows(row).Cells("AutoClsEn").Value = CBool(True) Then
+        If dgv.Rows(row).Cells("AutoClsEn").Value = True Then
             wrByte1 = (wrByte1 Or 2)
         End If
         Call dgvWrGroup.addRegisterWrite(baseAddress, 32, wrByte1)
@@ -306,22 +306,22 @@ Partial Public Class superPd
         wrByte1 = (wrByte1 Or 16)
         Call dgvWrGroup.addRegisterWrite(baseAddress, 33, wrByte1)
         wrByte1 = 0
-        If dgv.Rows(row).Cells("inOver").Value = CBool(True) Then
+        If dgv.Rows(row).Cells("inOver").Value = True Then
             wrByte1 = (wrByte1 Or 2)
         End If
-        If dgv.Rows(row).Cells("clsOver").Value = CBool(True) Then
+        If dgv.Rows(row).Cells("clsOver").Value = True Then
             wrByte1 = (wrByte1 Or 1)
         End If
-        If dgv.Rows(row).Cells("markOver").Value = CBool(True) Then
+        If dgv.Rows(row).Cells("markOver").Value = True Then
             wrByte1 = (wrByte1 Or 4)
         End If
-        If dgv.Rows(row).Cells("currOver").Value = CBool(True) Then
+        If dgv.Rows(row).Cells("currOver").Value = True Then
             wrByte1 = (wrByte1 Or 8)
         End If
         Call dgvWrGroup.addRegisterWrite(baseAddress, 35, wrByte1)
         cmbType = CType(dgv.Rows(row).Cells("pdtype"), DataGridViewComboBoxCell)
         wrByte1 = Convert.ToByte(cmbType.Items.IndexOf(cmbType.Value))
-        If dgv.Rows(row).Cells("DualSig").Value = CBool(True) Then
+        If dgv.Rows(row).Cells("DualSig").Value = True Then
             wrByte1 = (wrByte1 Or 16)
         End If
         Call dgvWrGroup.addRegisterWrite(baseAddress, 37, wrByte1)
