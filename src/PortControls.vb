@@ -406,14 +406,14 @@ Public Class PortControls
             ' measurement is ready.
             reg = registerRead(s_chipNo, CByte(&H33 + (&H4 * s_portNo)))
             LogWrite(rtbCmdLog, 2, "Read  Chip 0x" & twoNibbleHex(s_chipNo) & " RegAddr: xpNmsb  Data: " & twoNibbleHex(reg))
-            If ((reg And CByte(&H40)) <> 0) Then
+            If ((reg And &H40) <> 0) Then
                 rtbAppendLine(rtbCmdLog, "xpNmsb[acs] set: Autoclass measured!")
                 Exit While
             End If
             LogWrite(rtbCmdLog, 2, "xpNmsb[acs] clr: Autoclass request pending...")
         End While
 
-        If ((reg And CByte(&H40)) = 0) Then
+        If ((reg And &H40) = 0) Then
             rtbAppendLine(rtbCmdLog, "ERROR: Power On Timed Out")
             lAcsPower.Text = "Error"
             s_acsMeasVal = gcNA
@@ -742,7 +742,7 @@ Public Class PortControls
                 ' Port detect code 15 means per-channel (dual-signature) status. Each channel then
                 ' gets its own allocation from clsBits bits 4:2 (A) and 7:5 (B). When neither
                 ' channel is good, all three allocation labels keep their previous text.
-                If ((detReg And CByte(&HF)) = 15) Then
+                If ((detReg And &HF) = 15) Then
                     lPseAllocPwr.Text = "See Channel Status"
                     If (pwrStatGoodA = True) Then
                         ' TryGetValue writes back through the Text property. A code with no LUT
@@ -908,7 +908,7 @@ Public Class PortControls
         'autoclass
         temp = controlGroup.PopByte()
         ' hpfeatN bit 1 disables physical-layer autoclass, so the box is checked when it is clear.
-        chk_AcsReqP.Checked = ((temp And CByte(&H2)) = 0)
+        chk_AcsReqP.Checked = ((temp And &H2) = 0)
 
         'Read hpmdN as one byte
         temp = controlGroup.PopByte()
@@ -946,7 +946,7 @@ Public Class PortControls
         ' This picks between cut entries that share a value, such as 98 for "Cl. 4/DS" and "Cl.
         ' 4/SS".
         sigFilter = "DS"
-        If ((registerRead(s_chipNo, CByte(&HC + s_portNo)) And CByte(&HF)) = 15) Then
+        If ((registerRead(s_chipNo, CByte(&HC + s_portNo)) And &HF) = 15) Then
             sigFilter = "SS"
         End If
 
@@ -1157,8 +1157,8 @@ Public Class PortControls
 
     'Name: lookupCutLimIndex - Returns the index value in the cb_Cut and cb_Lim drop down menus
     Private Function lookupCutLimIndex(ByVal pseAllocatedPwr As Byte, ByVal isSS As Boolean) As Object
-        Dim compPwripd As String
-        Dim modePwripds As New Dictionary(Of String, Byte) From {
+        Dim classKey As String
+        Dim cutLimIndexByClass As New Dictionary(Of String, Byte) From {
         {"1/SS", 0},
         {"2/SS", 1},
         {"3/SS", 2},
@@ -1175,18 +1175,18 @@ Public Class PortControls
         }
 
         'comute key string
-        compPwripd = pseAllocatedPwr.ToString & "/"
+        classKey = pseAllocatedPwr.ToString & "/"
         ' The key is "<class>/SS" or "<class>/DS". Class 0, or DS classes above 5, are not in the
         ' map and throw KeyNotFoundException. With cb_MaxPwrDS at index 0-2, computeAssignedClass
         ' never returns more than 5.
         If isSS = True Then
-            compPwripd = compPwripd & "SS"
+            classKey = classKey & "SS"
         Else
-            compPwripd = compPwripd & "DS"
+            classKey = classKey & "DS"
         End If
 
         'return value
-        Return modePwripds(compPwripd)
+        Return cutLimIndexByClass(classKey)
     End Function
 
     'Name: CalculateSuggestedValues - Provides the recommendation
