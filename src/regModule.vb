@@ -885,8 +885,9 @@ Module regModule
                ' The text is parsed as hex with Val, and text with no valid hex digits gives 0. Only
                ' the field's own low bits are kept, so 1FF in a 4-bit field gives F.
                Dim fieldMask As Long = (1 << (.f_regField.f_Msb - .f_regField.f_Lsb + 1)) - 1
-               If .f_regField.f_Value <> (CLng(Val("&H" & .Text)) And fieldMask) Then
-                  .f_regField.f_Value = CLng(Val("&H" & .Text)) And fieldMask
+               Dim typedValue As Long = CLng(Val("&H" & .Text)) And fieldMask
+               If .f_regField.f_Value <> typedValue Then
+                  .f_regField.f_Value = typedValue
                   .f_regRegister.setWriteBits(.f_regField.f_Value, .f_regField.f_Msb, .f_regField.f_Lsb)
 
                End If
